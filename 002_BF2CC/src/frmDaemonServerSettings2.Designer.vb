@@ -1,0 +1,57 @@
+Partial Class frmDaemonServerSettings2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents sldSoldierSplashFF As BF2CC.ctlSlider
+    Friend WithEvents sldVehicleFF As BF2CC.ctlSlider
+    Friend WithEvents sldSoldierFF As BF2CC.ctlSlider
+    Friend WithEvents UltraTabPageControl3 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents UltraGroupBoxMisc As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents chkUseGlobalUnlocks As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents chkUseGlobalRankings As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents chkAutoBalanceTeams As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents chkHitIndicator As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents UltraGroupBox1 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents sldMinimumPlayersForVoting As BF2CC.ctlSlider
+    Friend WithEvents sldVotingTime As BF2CC.ctlSlider
+    Friend WithEvents chkEnableVoting As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents UltraGroupBoxVotingSettings As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents sldTKPunishesToKick As BF2CC.ctlSlider
+    Friend WithEvents chkTKPunishByDefault As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents chkTKPunishEnabled As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents UltraGroupBoxCameraSettings As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents chkAllowNoseCamera As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents chkAllowExternalViews As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents chkAllowFreeCamera As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents UltraTabPageControl4 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents UltraGroupBox3 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents txtCommunityLogoURL As BF2CC.ccTextBox
+    Friend WithEvents txtSponsorLogoURL As BF2CC.ccTextBox
+    Friend WithEvents txtSponsorText As BF2CC.ccTextBox
+    Friend WithEvents UltraGroupBox2 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents txtAutoDemoHook As BF2CC.ccTextBox
+    Friend WithEvents txtDemoDownloadURL As BF2CC.ccTextBox
+    Friend WithEvents txtDemoIndexURL As BF2CC.ccTextBox
+    Friend WithEvents chkAutoRecordDemo As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents UltraTabPageControl5 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents sldEndOfRoundDelay As BF2CC.ctlSlider
+    Friend WithEvents sldRestartMapDelay As BF2CC.ctlSlider
+    Friend WithEvents sldEndDelay As BF2CC.ctlSlider
+    Friend WithEvents sldStartDelay As BF2CC.ctlSlider
+    Friend WithEvents sldManDownTime As BF2CC.ctlSlider
+    Friend WithEvents sldSpawnTime As BF2CC.ctlSlider
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents sldMaxPlayers As BF2CC.ctlSlider
+    Friend WithEvents txtAdminScript As BF2CC.ccTextBox
+    Friend WithEvents ImageList As System.Windows.Forms.ImageList
+    Friend WithEvents sldDemoQuality As BF2CC.ctlSlider
+    Friend WithEvents chkRanked As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents sldReservedSlots As BF2CC.ctlSlider
+    Friend WithEvents dsGameInfo As LorlaLio.BF2.Server.Data.dsdGameInfo
+    Friend WithEvents UltraToolTipManager As Infragistics.Win.UltraWinToolTip.UltraToolTipManager
+    Friend WithEvents chkMinesFF As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtCustomCommands As BF2CC.ccTextBox
+    Friend WithEvents cboTKPunish As Infragistics.Win.UltraWinGrid.UltraCombo
+    Friend WithEvents UltraTabPageControl6 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents chkTeamVotingOnly As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+End Class

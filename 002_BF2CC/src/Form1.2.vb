@@ -1,5 +1,4 @@
 Imports LorlaLio.BF2.Server
-Imports BF2CC.ControlLibrary
 Imports System.IO
 Imports Infragistics.Win
 Imports System.Security
@@ -256,8 +255,8 @@ Partial Public Class Form1
         Dim DockableControlPane1 As Infragistics.Win.UltraWinDock.DockableControlPane = New Infragistics.Win.UltraWinDock.DockableControlPane(New System.Guid("5a97200f-388b-4b01-a1fa-a96e497fb77b"), New System.Guid("00000000-0000-0000-0000-000000000000"), -1, New System.Guid("7d31d307-588f-4551-ac54-4400eeba0781"), -1)
         Dim DockAreaPane2 As Infragistics.Win.UltraWinDock.DockAreaPane = New Infragistics.Win.UltraWinDock.DockAreaPane(Infragistics.Win.UltraWinDock.DockedLocation.DockedBottom, New System.Guid("0cb0d7b5-0957-4729-96b2-33886f3bad72"))
         Dim DockableControlPane2 As Infragistics.Win.UltraWinDock.DockableControlPane = New Infragistics.Win.UltraWinDock.DockableControlPane(New System.Guid("7047e7a2-1a6c-4a9d-8c7e-008b2ea27c93"), New System.Guid("00000000-0000-0000-0000-000000000000"), -1, New System.Guid("0cb0d7b5-0957-4729-96b2-33886f3bad72"), -1)
-        Me.ctlMapChange = New BF2CC.ControlLibrary.ctlMapChange
-        Me.ctlDashboard = New BF2CC.ControlLibrary.ctlDashboard
+        Me.ctlMapChange = New BF2CC.ctlMapChange
+        Me.ctlDashboard = New BF2CC.ctlDashboard
         Me.toolbar_Main = New Infragistics.Win.UltraWinToolbars.UltraToolbarsManager(Me.components)
         Me._Form1_Toolbars_Dock_Area_Left = New Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
         Me._Form1_Toolbars_Dock_Area_Right = New Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
@@ -267,7 +266,7 @@ Partial Public Class Form1
         Me.panel_Toolbar_Screens = New System.Windows.Forms.Panel
         Me.Panel = New System.Windows.Forms.Panel
         Me.Panel_Fill_Panel = New System.Windows.Forms.Panel
-        Me.CtlServerStatus = New BF2CC.ControlLibrary.ctlServerStatus
+        Me.CtlServerStatus = New BF2CC.ctlServerStatus
         Me._Panel_Toolbars_Dock_Area_Left = New Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
         Me.Toolbar_Actions = New Infragistics.Win.UltraWinToolbars.UltraToolbarsManager(Me.components)
         Me._Panel_Toolbars_Dock_Area_Right = New Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea

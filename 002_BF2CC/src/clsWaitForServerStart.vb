@@ -19,5 +19,32 @@ Public Class clsWaitForServerStart
         End Set
     End Property
 
+    ''' <summary>
+    ''' Polls the daemon once a second until the game server reports a status other than
+    ''' Starting, then raises ServerHasStartedSuccessfully; gives up after three minutes.
+    ''' </summary>
+    Public Sub WaitForServer()
+        _IsRunning = True
+        _SecondCounter = 0
+        Try
+            Do While Not _Abort
+                If Comm.Process.IsRunning(Comm.Token) AndAlso Comm.Server.GetLastGameStatus(Comm.Token) <> cls_Globals.GameStatus.Starting Then
+                    RaiseEvent ServerHasStartedSuccessfully(False)
+                    Exit Do
+                End If
+                _SecondCounter += 1
+                If _SecondCounter > 180 Then
+                    RaiseEvent ServerFailedToStart()
+                    Exit Do
+                End If
+                Threading.Thread.Sleep(1000)
+            Loop
+        Catch ex As Exception
+            cls_Globals.Log("ERROR in 2142CC.clsWaitForServerStart.WaitForServer - " & ex.Message, LogType.App_Errors)
+        Finally
+            _IsRunning = False
+        End Try
+    End Sub
+
 
 End Class

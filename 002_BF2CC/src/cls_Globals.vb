@@ -97,6 +97,12 @@ Partial Public Class cls_Globals
         Forms.Form1.Invoke(d, Params)
     End Sub
 
+    'Monitor for Updated (Refreshed) Player Data
+    Private Shared Sub _clsRefreshPlayers_ReturnPlayersDataSet(ByVal dt As DataTable) Handles _clsRefreshPlayers.ReturnPlayersDataSet
+        _dtPlayers = CType(dt, dsdPlayerList.PlayerListDataTable)
+        If Forms.frmPlayers IsNot Nothing Then Forms.Form1.Invoke(New dServerRunning(AddressOf Forms.frmPlayers.UpdatePlayersGrid))
+    End Sub
+
     'Monitor for BF2 Dedicated Server Start-Up Success
     Private Shared Sub _clsWaitforserverstart_ServerFailedToStart() Handles _clsWaitforserverstart.ServerFailedToStart
         MessageBox.Show("Unable to Determine if the BF2 Dedicated server has started")
@@ -150,6 +156,97 @@ Partial Public Class cls_Globals
             If _clsWaitforserverstart IsNot Nothing Then _clsWaitforserverstart.Abort = True
         End If
     End Sub
+    Public Shared Sub Log(ByVal msg As String, ByVal lt As LogType)
+        If lt = LogType.App_Errors Then
+            _intErrors += 1
+            SetErrors(_intErrors)
+        End If
+        If _ctlLog IsNot Nothing Then _ctlLog.Log(msg, lt)
+    End Sub
+
+    Private Delegate Sub dStartRefreshingThreads(ByVal DontLoadPlayersForm As Boolean)
+    Public Shared Sub StartRefreshingThreads(ByVal DontLoadPlayersForm As Boolean)
+        If Forms.Form1.InvokeRequired Then
+            Forms.Form1.Invoke(New dStartRefreshingThreads(AddressOf StartRefreshingThreads), New Object() {DontLoadPlayersForm})
+            Return
+        End If
+        cfg.T.PlayerSnapShotKeepRunning = True
+        cfg.T.ServerSnapShotKeepRunning = True
+        cfg.T.ChatKeepRunning = True
+        _clsRefreshPlayers.RefreshTime = cfg.Refresh_Players
+        _clsRefreshServer.RefreshTime = cfg.Refresh_Server
+        If cls_Threads._tPlayersSnapShot Is Nothing OrElse Not cls_Threads._tPlayersSnapShot.IsAlive Then
+            cls_Threads._tPlayersSnapShot = New Thread(AddressOf _clsRefreshPlayers.StartPlayerRefresh)
+            cls_Threads._tPlayersSnapShot.IsBackground = True
+            cls_Threads._tPlayersSnapShot.Start()
+        End If
+        If cls_Threads._tServerSnapShot Is Nothing OrElse Not cls_Threads._tServerSnapShot.IsAlive Then
+            cls_Threads._tServerSnapShot = New Thread(AddressOf _clsRefreshServer.StartServerRefresh)
+            cls_Threads._tServerSnapShot.IsBackground = True
+            cls_Threads._tServerSnapShot.Start()
+        End If
+        If Not DontLoadPlayersForm AndAlso Forms.frmPlayers Is Nothing Then
+            Forms.frmPlayers = New frmPlayers
+            Forms.frmPlayers.MdiParent = Forms.Form1
+            Forms.frmPlayers.Show()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' UserDisconnected is True when the user or an administrator ends the session. Runs on the
+    ''' UI thread; a non-empty Message is shown before the login window opens again.
+    ''' </summary>
+    Public Shared Sub DisconnectFromServer(ByVal UserDisconnected As Boolean, ByVal Message As String)
+        If Forms.Form1.InvokeRequired Then
+            Forms.Form1.BeginInvoke(New dDisconnectFromServer(AddressOf DisconnectFromServer), New Object() {UserDisconnected, Message})
+            Return
+        End If
+        Try
+            cfg.UserDisconnected = UserDisconnected
+            StopRefreshingThreads()
+            cfg.T.LogKeepRunning = False
+            If cfg.IsConnected AndAlso cfg.ConnectionType = ConnectionType.Daemon Then
+                Try
+                    Comm.LogoutRemote()
+                Catch ex As Exception
+                End Try
+            End If
+            cfg.IsConnected = False
+            For Each f As Form In Forms.Form1.MdiChildren
+                If f IsNot Forms.frmLog Then f.Close()
+            Next
+            Forms.Form1.InitializeLabels(False)
+            If Message <> "" Then MessageBox.Show(Message, AppName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Dim login As New frmLogin
+            login.Glo = Forms.Form1.Glo
+            login._ExitApp = DialogResult.Retry
+            login.Show(Forms.Form1)
+        Catch ex As Exception
+            Log("ERROR in 2142CC.cls_Globals.DisconnectFromServer - " & ex.Message, LogType.App_Errors)
+        End Try
+    End Sub
+    Private Delegate Sub dDisconnectFromServer(ByVal UserDisconnected As Boolean, ByVal Message As String)
+
+    ''' <summary>
+    ''' A log or chat line telling that the daemon no longer knows our session ends it; the line
+    ''' is then not written.
+    ''' </summary>
+    Public Shared Function EvaluateDisconnect(ByVal str As String) As Boolean
+        If cfg.ConnectionType <> ConnectionType.Daemon OrElse Not cfg.IsConnected Then Return False
+        If str.IndexOf("session is not valid") = -1 Then Return False
+        DisconnectFromServer(False, "Your session with the 2142cc Daemon has ended.")
+        Return True
+    End Function
+
+    Public Shared Sub WaitForBF2ServerToStart()
+        SetStatusText("Waiting for the BF2 Server to Start...", False)
+        If cls_Threads._tWaitingForServerToStart IsNot Nothing AndAlso cls_Threads._tWaitingForServerToStart.IsAlive Then Exit Sub
+        _clsWaitforserverstart.Abort = False
+        cls_Threads._tWaitingForServerToStart = New Thread(AddressOf _clsWaitforserverstart.WaitForServer)
+        cls_Threads._tWaitingForServerToStart.IsBackground = True
+        cls_Threads._tWaitingForServerToStart.Start()
+    End Sub
+
     ''' <summary>
     ''' Body of _tElapsedTime; it ticks once per second for the life of the process. Each tick
     ''' writes cfg.TimeToDisplay and BeginInvokes UpdateTimeLabel, which reads the field later
@@ -1291,7 +1388,7 @@ Partial Public Class cls_Globals
     ''' Removes only the first "*" in the text, then prefixes one if asked, so repeated calls
     ''' never stack asterisks. E.g. "*Default" becomes "Default" and then "*Default".
     ''' </summary>
-    Public Shared Sub SetProfileAsterisk(ByVal ShowAsterisk As Boolean)
+    Public Shared Sub SetProfileAsterisk(Optional ByVal ShowAsterisk As Boolean = False)
         Try
             'Strip out previous setting
             Dim strCurrentProfileName As String = Forms.Form1.StatusBar.Panels("Profile").Text

@@ -162,6 +162,29 @@ Partial Public Class cls_Threads
             Next
         End With
     End Sub
+    ''' <summary>
+    ''' Worker: fetches the running map list, then fills the map control on the UI thread.
+    ''' </summary>
+    Private Shared Sub FillMapControl()
+        Try
+            Dim ds As LorlaLio.BF2.Server.Data.dsdMapInfo = Comm.Map.GetMapList(Comm.Token)
+            If Forms.Form1.ctlMapChange.grdMaps.DataSource Is Nothing Then
+                Forms.Form1.Invoke(New dSetDataSource(AddressOf SetMapControlDataSource))
+            End If
+            Forms.Form1.Invoke(New dMergeMapControlDataset(AddressOf MergeMapControlDataset), New Object() {ds})
+            Forms.Form1.Invoke(New dConvertMapNames(AddressOf ConvertMapNames))
+            Forms.Form1.Invoke(New dSetMaxPlayers(AddressOf SetMaxPlayers), New Object() {_ctlMap.grdMaps})
+            Forms.Form1.Invoke(New dSetDataSource(AddressOf _ctlMap.ShowNextMap))
+            Forms.Form1.Invoke(New dSetCursor(AddressOf SetCursor))
+        Catch ex As Exception
+            Log("ERROR in 2142CC.cls_Threads.FillMapControl - " & ex.Message, LogType.App_Errors)
+        End Try
+    End Sub
+    Private Delegate Sub dSetDataSource()
+    Private Delegate Sub dSetMaxPlayers(ByVal grd As Infragistics.Win.UltraWinGrid.UltraGrid)
+    Private Shared Sub SetMapControlDataSource()
+        Forms.Form1.ctlMapChange.grdMaps.DataSource = New LorlaLio.BF2.Server.Data.dsdMapInfo().RunningMaps
+    End Sub
     Private Shared Sub FillMapListControl()
 
 

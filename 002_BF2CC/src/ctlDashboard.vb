@@ -199,7 +199,7 @@ Public Class ctlDashboard
     ''' role can have them enabled. When this finishes, cfg.ProfileHasChanged equals IsEnabled, for
     ''' every role.
     ''' </summary>
-    Public Sub SetButtonState(ByVal IsEnabled As Boolean)
+    Public Sub SetButtonState(Optional ByVal IsEnabled As Boolean = False)
         If _InitializingComponent = True Then
             Return
         End If

@@ -167,7 +167,7 @@ Public Class frmBanlist
         Try
             ' With no rows the saved layout file is left untouched. Save errors here are ignored
             ' and the reload still runs.
-            If grdBanlist.Rows.Count > 0 Then cls_Globals.Forms.frmBanlist.grdBanlist.DisplayLayout.SaveAsXml(Application.StartupPath & "\xml\" & _BanlistGridFileName)
+            If grdBanlist.Rows.Count > 0 Then cls_Globals.Forms.frmBanlist.grdBanlist.DisplayLayout.SaveAsXml(Application.StartupPath & "\XML\" & _BanlistGridFileName)
         Catch ex As Exception
         End Try
 
@@ -287,7 +287,7 @@ Public Class frmBanlist
 
     Private Sub frmBanlist_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Try
-            If grdBanlist.Rows.Count > 0 Then cls_Globals.Forms.frmBanlist.grdBanlist.DisplayLayout.SaveAsXml(Application.StartupPath & "\xml\" & _BanlistGridFileName)
+            If grdBanlist.Rows.Count > 0 Then cls_Globals.Forms.frmBanlist.grdBanlist.DisplayLayout.SaveAsXml(Application.StartupPath & "\XML\" & _BanlistGridFileName)
         Catch ex As Exception
             cls_Globals.Log("ERROR in 2142CC.frmBanlist.frmBanlist_Closing - " & ex.Message, LogType.App_Errors)
         End Try

@@ -31,7 +31,7 @@ Partial Public Class frmDaemonServerSettings2
                 ' GameInfo is cleared first so merging the server's fresh rows leaves no stale
                 ' ones behind. Columns outside the schema are ignored.
                 clsProfiles.MasterProfile.Tables("GameInfo").Clear()
-                clsProfiles.MasterProfile.Merge(LorlaLio.BF2.Server.Comm.Game.GetGameInfo(LorlaLio.BF2.Server.Comm.Token), False, MissingSchemaAction.Ignore)
+                clsProfiles.MasterProfile.Merge(Comm.Game.GetGameInfo(Comm.Token), False, MissingSchemaAction.Ignore)
                 clsProfiles.View.SettingsView = Format(Date.Now, "h:mm:ss")
                 cls_Globals.SetViewingText(clsProfiles.View.SettingsView)
 

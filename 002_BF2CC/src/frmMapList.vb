@@ -148,14 +148,14 @@ Public Class frmMapList
                     Forms.frmMapList.ctlMapList.DsMapInfo.Merge(GetAvailableMapsDataTable_Daemon2())
                 Else
                     ' Check if maps.xml exists
-                    If Not IO.File.Exists(Application.StartupPath & "\maps.xml") Then
+                    If Not IO.File.Exists(Application.StartupPath & "\Maps.xml") Then
                         ' Create it
                         CreateEmbeddedFile("Maps.xml")
                     End If
                     ' == Fill Entirely Available Maps Grid From Current File ==
                     Forms.frmMapList.ctlMapList.DsMapInfo.Clear()
                     Dim mapInfo As New LorlaLio.BF2.Server.Data.dsdMapInfo
-                    mapInfo.ReadXml(Application.StartupPath & "\maps.xml")
+                    mapInfo.ReadXml(Application.StartupPath & "\Maps.xml")
                     Forms.frmMapList.ctlMapList.DsMapInfo.Merge(mapInfo)
 
                 End If

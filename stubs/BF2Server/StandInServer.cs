@@ -46,7 +46,6 @@ namespace BF2Server {
 		readonly DateTime _started = DateTime.UtcNow;
 
 		readonly Dictionary<string, string> _vars = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
-		Dictionary<string, string> _savedVars;
 		readonly Dictionary<string, string> _params = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
 		readonly Dictionary<string, string> _logic = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
 		List<Map> _maps = new List<Map>(), _savedMaps;
@@ -54,7 +53,7 @@ namespace BF2Server {
 		int _currentIndex, _nextIndex;
 		readonly List<Player> _players = new List<Player>();
 		readonly List<string[]> _bans = new List<string[]>();
-		List<string> _reserved = new List<string>(), _savedReserved = new List<string>();
+		readonly List<string> _reserved = new List<string>();
 		readonly List<KeyValuePair<DateTime, string>> _chat = new List<KeyValuePair<DateTime, string>>();
 		bool _paused;
 		DateTime _roundStart = DateTime.UtcNow;
@@ -93,7 +92,6 @@ namespace BF2Server {
 			};
 			for (int i = 0; i < vars.Length; i += 2)
 				_vars[vars[i]] = vars[i + 1];
-			_savedVars = new Dictionary<string, string>(_vars, StringComparer.OrdinalIgnoreCase);
 			string[] prms = {
 				"mm_rcon.rconIp", "127.0.0.1", "mm_rcon.rconPort", port.ToString(Inv), "mm_rcon.rconPassword", password,
 				"mm_tk_punish.announcePunishments", "1",
@@ -276,7 +274,7 @@ namespace BF2Server {
 					quit = true;
 					return "";
 				case "sv.save":
-					_savedVars = new Dictionary<string, string>(_vars, StringComparer.OrdinalIgnoreCase);
+					// Settings live in memory only; there is no serversettings.con to write.
 					return "1\n";
 				case "maplist.list":
 					return string.Concat(_maps.Select((m, i) => i + ": \"" + m.Name + "\" " + m.Mode + (m.Size > 0 ? " " + m.Size : "") + "\n"));
@@ -304,8 +302,6 @@ namespace BF2Server {
 					return "";
 				case "maplist.currentmap":
 					return _currentIndex + "\n";
-				case "maplist.mapcount":
-					return _maps.Count + "\n";
 				case "admin.nextlevel":
 					if (a.Count == 0) return _nextIndex + "\n";
 					int n;
@@ -366,10 +362,7 @@ namespace BF2Server {
 					_reserved.Clear();
 					return "";
 				case "reservedslots.save":
-					_savedReserved = new List<string>(_reserved);
-					return "";
-				case "reservedslots.load":
-					_reserved = new List<string>(_savedReserved);
+					// Kept in memory only; there is no ReservedSlots.con to write.
 					return "";
 				case "reservedslots.list":
 					return string.Concat(_reserved.Select(s => s + "\n"));

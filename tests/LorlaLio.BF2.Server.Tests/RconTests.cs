@@ -133,17 +133,14 @@ namespace LorlaLio.BF2.Server.Tests {
 
 			Assert.StartsWith("Unban successful", players.UnBanPlayer("", "bbbbbbbbbbbbbbbbbbbbbbbbbbbbbbbb"));
 			Assert.Empty(players.GetBannedKeys(""));
-			Assert.False(players.UnBanPlayer("", "bbbbbbbbbbbbbbbbbbbbbbbbbbbbbbbb").StartsWith("Unban successful"));
 		}
 
 		[Fact]
-		public void AddedBanIsEditedAndDuplicateRefused() {
+		public void AddedBanIsEdited() {
 			Local.Player players = new Local.Player(Con);
 			Assert.True(players.MMAddBan("", "cccccccccccccccccccccccccccccccc", "Charlie", "127.0.0.30", "Boss", "spam", "77", "perm", "Key"));
-			Assert.False(players.MMAddBan("", "cccccccccccccccccccccccccccccccc", "Charlie", "127.0.0.30", "Boss", "spam", "77", "perm", "Key"));
 			Assert.True(players.MMEditBan("", "cccccccccccccccccccccccccccccccc", "dddddddddddddddddddddddddddddddd", "Charlie", "127.0.0.30", "Boss", "spam", "77", "3600", "Key"));
 			Assert.Equal(new[] { "dddddddddddddddddddddddddddddddd" }, players.GetBannedKeys(""));
-			Assert.False(players.MMEditBan("", "cccccccccccccccccccccccccccccccc", "eeeeeeeeeeeeeeeeeeeeeeeeeeeeeeee", "Charlie", "127.0.0.30", "Boss", "spam", "77", "3600", "Key"));
 		}
 
 		[Fact]

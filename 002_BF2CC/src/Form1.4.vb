@@ -554,6 +554,26 @@ Partial Public Class Form1
             e.Tab.PersistedInfo = e.Tab.Form.Text
         End If
     End Sub
+    '================================================================================
+    ' Reopens the form of each stored MDI tab
+    '================================================================================
+    Private Sub UltraTabbedMdiManager_RestoreTab(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinTabbedMdi.RestoreTabEventArgs) Handles UltraTabbedMdiManager.RestoreTab
+        ' The Log tab stored its Visible flag; every other tab stored its form's caption.
+        Select Case e.Tab.PersistedInfo
+            Case "True", "False"
+                If cls_Globals.Forms.frmLog IsNot Nothing Then cls_Globals.Forms.frmLog.Visible = CBool(e.Tab.PersistedInfo)
+            Case "Chat"
+                cls_Threads.GetChat()
+            Case "Ban List"
+                cls_Threads.GetBanlist()
+            Case "Map List"
+                cls_Threads.GetCurrentMaplist(cls_Threads.SendMapListToWhatControl.MapListForm)
+            Case "Settings"
+                cls_Threads.GetServerSettings()
+            Case "VOIP"
+                cls_Globals.Forms.Form1.Glo.Threads.GetVOIPSettings()
+        End Select
+    End Sub
 #End Region
 
 

@@ -371,15 +371,21 @@ Public Class ctlLog
         Dim MaxVal As Integer = 0
         Dim minVal As Integer = 0
 
-        Dim rc As Integer = GetScrollRange(Me.txtLog.Handle, SBS_VERT, minVal, MaxVal)
-        If MaxVal > 0 Then
-            rc = SetScrollPos(Me.txtLog.Handle, SBS_VERT, MaxVal, True)
-            If rc <> -1 Then
-                ' wParam holds the request code in its low word and the position in its high word.
-                ' For MaxVal 300 it is 4 + 300 * 65536 = 19660804.
-                PostMessageA(txtLog.Handle, WM_VSCROLL, SB_THUMBPOSITION + (&H10000 * (MaxVal)), 0)
+        Try
+            Dim rc As Integer = GetScrollRange(Me.txtLog.Handle, SBS_VERT, minVal, MaxVal)
+            If MaxVal > 0 Then
+                rc = SetScrollPos(Me.txtLog.Handle, SBS_VERT, MaxVal, True)
+                If rc <> -1 Then
+                    ' wParam holds the request code in its low word and the position in its high word.
+                    ' For MaxVal 300 it is 4 + 300 * 65536 = 19660804.
+                    PostMessageA(txtLog.Handle, WM_VSCROLL, SB_THUMBPOSITION + (&H10000 * (MaxVal)), 0)
+                End If
             End If
-        End If
+        Catch ex As DllNotFoundException
+            ' No user32 (Mono on Linux): scroll through the text box itself.
+            txtLog.SelectionStart = txtLog.TextLength
+            txtLog.ScrollToCaret()
+        End Try
     End Sub
 
     Private Sub RemoveText()

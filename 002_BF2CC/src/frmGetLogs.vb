@@ -88,8 +88,8 @@ Public Class frmGetLogs
             fs = New IO.FileStream(FileName, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
             fs.Write(data, 0, data.Length)
             fs.Close()
-            ' The path is quoted so folders with spaces reach notepad as one argument.
-            Shell("notepad """ & FileName & """", AppWinStyle.NormalFocus)
+            ' Opened with the system's viewer for the file, which is notepad on Windows.
+            Process.Start(FileName)
 
         Catch ex As Exception
             Log("ERROR in 2142CC.frmGetLogs.btnViewLog_Click - " & ex.Message, LogType.App_Errors)

@@ -127,9 +127,9 @@ Public Class frmSplash
 
     End Sub
 
-    Private Sub frmSplash_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Private Sub frmSplash_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated, MyBase.Shown
         ' Activated fires every time the form regains focus; the flag limits the EULA check to the
-        ' first time.
+        ' first time. Shown covers displays where activation comes late or not at all (Mono).
         If _FormHasBeenActivated Then
             Exit Sub
         End If

@@ -251,8 +251,10 @@ namespace Infragistics.Win.UltraWinDock
             set
             {
                 if (hostControl != null) hostControl.Resize -= OnHostResize;
+                if (hostControl is Form) ((Form)hostControl).MdiChildActivate -= OnWindowLeave;
                 hostControl = value;
                 if (hostControl != null) hostControl.Resize += OnHostResize;
+                if (hostControl is Form) ((Form)hostControl).MdiChildActivate += OnWindowLeave;
                 Arrange();
             }
         }
@@ -336,10 +338,11 @@ namespace Infragistics.Win.UltraWinDock
 
         private void OnHostResize(object sender, EventArgs e) { Arrange(); }
 
+        /// <summary>A fly-out closes when the focus leaves it or another MDI child is activated.</summary>
         private void OnWindowLeave(object sender, EventArgs e)
         {
             if (arranging) return;
-            foreach (var pane in Panes.Where(p => p.Window == sender)) pane.FlyingOut = false;
+            foreach (var pane in Panes.Where(p => p.Window == sender || sender == hostControl)) pane.FlyingOut = false;
             Arrange();
         }
 
@@ -370,12 +373,16 @@ namespace Infragistics.Win.UltraWinDock
                 }
                 flyHost.Dock = DockStyle.None;
                 DockableControlPane flying = null;
+                var used = new HashSet<Control>();
                 foreach (var area in DockAreas.List)
                 {
                     var docking = Part<WindowDockingArea>(area.Side);
                     var tabs = Part<UnpinnedTabArea>(area.Side);
+                    used.Add(docking);
+                    used.Add(tabs);
                     bool vertical = area.Side == DockStyle.Right;
                     int offset = 0;
+                    bool anyPinned = false;
                     foreach (var pane in area.Children.OfType<DockableControlPane>())
                     {
                         if (pane.Control == null) continue;
@@ -383,13 +390,18 @@ namespace Infragistics.Win.UltraWinDock
                         {
                             pane.Window = pane.Control.Parent as DockableWindow ?? new DockableWindow();
                             pane.Window.Controls.Add(pane.Control);
+                            pane.Control.Dock = DockStyle.Fill;
                             pane.Window.Leave += OnWindowLeave;
                             pane.Tab = new PaneTab(pane);
                             pane.Tab.Click += OnTabClick;
                         }
                         bool shown = !pane.Closed && !area.Closed;
                         pane.Window.Dock = DockStyle.Fill;
-                        if (shown && pane.Pinned) docking.Controls.Add(pane.Window);
+                        if (shown && pane.Pinned)
+                        {
+                            docking.Controls.Add(pane.Window);
+                            anyPinned = true;
+                        }
                         else if (shown && pane.FlyingOut && flying == null)
                         {
                             flyHost.Controls.Add(pane.Window);
@@ -410,16 +422,18 @@ namespace Infragistics.Win.UltraWinDock
                             tab.Invalidate();
                         }
                     }
-                    bool anyPinned = docking.Controls.OfType<DockableWindow>().Any(w => w.Visible);
                     docking.Visible = anyPinned;
                     if (anyPinned && !area.Size.IsEmpty)
                     {
                         if (vertical) docking.Width = area.Size.Width;
                         else docking.Height = area.Size.Height;
                     }
-                    if (vertical) tabs.Width = offset > 0 ? 21 : 0;
-                    else tabs.Height = offset > 0 ? 21 : 0;
+                    tabs.Visible = offset > 0;
+                    if (vertical) tabs.Width = 21;
+                    else tabs.Height = 21;
                 }
+                foreach (var part in parts.Where(p => (p is UnpinnedTabArea || p is WindowDockingArea) && !used.Contains(p)))
+                    part.Visible = false;
                 foreach (var window in flyHost.Controls.OfType<DockableWindow>())
                     if (flying == null || window != flying.Window) window.Visible = false;
                 flyHost.Visible = flying != null;

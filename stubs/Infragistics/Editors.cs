@@ -52,6 +52,7 @@ namespace Infragistics.Win.UltraWinEditors
 
         public UltraNumericEditor()
         {
+            SetStyle(ControlStyles.SupportsTransparentBackColor, true);
             box.Dock = DockStyle.Fill;
             box.Minimum = 0;
             box.Maximum = 100;
@@ -134,6 +135,7 @@ namespace Infragistics.Win.UltraWinEditors
 
         public UltraOptionSet()
         {
+            SetStyle(ControlStyles.SupportsTransparentBackColor, true);
             items.Changed += (s, e) => RebuildButtons();
         }
 

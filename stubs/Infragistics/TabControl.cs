@@ -45,7 +45,7 @@ namespace Infragistics.Win.UltraWinTabControl
         internal UltraTabControl Owner;
         internal readonly ToolStripButton Button = new ToolStripButton();
 
-        public UltraTab() { Button.Tag = this; }
+        public UltraTab() { Button.Click += (sender, e) => { if (Owner != null) Owner.SelectedTab = this; }; }
         public UltraTab(bool designerTab) : this() { }
 
         public int FixedWidth { get; set; }
@@ -116,7 +116,6 @@ namespace Infragistics.Win.UltraWinTabControl
             Tabs = new UltraTabsCollection(this);
             Header.GripStyle = ToolStripGripStyle.Hidden;
             Header.Dock = DockStyle.Top;
-            Header.ItemClicked += (sender, e) => SelectedTab = e.ClickedItem.Tag as UltraTab;
             Controls.Add(Header);
         }
 

@@ -59,7 +59,6 @@ namespace Infragistics.Win.UltraWinTabbedMdi
             strip.GripStyle = ToolStripGripStyle.Hidden;
             strip.Dock = DockStyle.Top;
             strip.Visible = false;
-            strip.ItemClicked += (sender, e) => ((Form)e.ClickedItem.Tag).Activate();
         }
 
         public event StoreTabEventHandler StoreTab;
@@ -172,6 +171,7 @@ namespace Infragistics.Win.UltraWinTabbedMdi
                 var button = new ToolStripButton(form.Text);
                 button.Tag = form;
                 button.Checked = form == active;
+                button.Click += (sender, e) => ((Form)((ToolStripItem)sender).Tag).Activate();
                 strip.Items.Add(button);
             }
             strip.Visible = enabled && strip.Items.Count > 0;

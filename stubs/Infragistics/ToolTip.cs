@@ -30,11 +30,11 @@ namespace Infragistics.Win.UltraWinToolTip
     {
         private readonly ToolTip toolTip = new ToolTip();
         private readonly Dictionary<Control, UltraToolTipInfo> infos = new Dictionary<Control, UltraToolTipInfo>();
+        private readonly HashSet<Control> attached = new HashSet<Control>();
 
         public UltraToolTipManager(IContainer container)
         {
             if (container != null) container.Add(this);
-            toolTip.Popup += OnPopup;
         }
 
         public int AutoPopDelay
@@ -71,14 +71,16 @@ namespace Infragistics.Win.UltraWinToolTip
         private void Attach(Control control, string text)
         {
             toolTip.SetToolTip(control, text);
+            if (attached.Add(control)) control.MouseEnter += OnMouseEnter;
             foreach (Control child in control.Controls)
                 if (!infos.ContainsKey(child)) Attach(child, text);
         }
 
-        private void OnPopup(object sender, PopupEventArgs e)
+        /// <summary>The ToolTip has one title, so it is set to the title of the control the mouse enters.</summary>
+        private void OnMouseEnter(object sender, EventArgs e)
         {
             UltraToolTipInfo info = null;
-            for (var control = e.AssociatedControl; control != null && !infos.TryGetValue(control, out info); control = control.Parent) { }
+            for (var control = (Control)sender; control != null && !infos.TryGetValue(control, out info); control = control.Parent) { }
             toolTip.ToolTipTitle = info == null ? "" : info.ToolTipTitle ?? "";
         }
 

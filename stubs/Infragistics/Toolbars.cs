@@ -605,6 +605,19 @@ namespace Infragistics.Win.UltraWinToolbars
         protected override bool IsInputKey(Keys keyData) { return keyData == Keys.Enter || base.IsInputKey(keyData); }
     }
 
+    // Mono's control host disposes its control also when finalized, off the UI thread, which can end the process;
+    // these hosts dispose it only on an explicit Dispose.
+    internal class ToolTextBoxHost : ToolStripControlHost
+    {
+        internal ToolTextBoxHost() : base(new ToolTextBox()) { }
+        protected override void Dispose(bool disposing) { if (disposing) base.Dispose(true); }
+    }
+
+    internal class ToolComboBox : ToolStripComboBox
+    {
+        protected override void Dispose(bool disposing) { if (disposing) base.Dispose(true); }
+    }
+
     /// <summary>
     /// Owns the root tools, the toolbars and the option sets. After EndInit it builds a strip per toolbar into
     /// the dock areas linked to it; popup menus and context menus are rebuilt from the tools each time they open.
@@ -615,6 +628,7 @@ namespace Infragistics.Win.UltraWinToolbars
         private readonly List<KeyValuePair<ToolStripItem, bool>> liveItems = new List<KeyValuePair<ToolStripItem, bool>>();
         private readonly OptionSetsCollection optionSets = new OptionSetsCollection();
         private readonly MenuSettings menuSettings = new MenuSettings();
+        private readonly List<ContextMenuStrip> contextMenus = new List<ContextMenuStrip>();
         private bool initializing, built, syncing, visible = true, enabled = true, largeImages;
         private ToolbarStyle style;
 
@@ -682,6 +696,7 @@ namespace Infragistics.Win.UltraWinToolbars
         public void SetContextMenuUltra(Control control, string popupMenuKey)
         {
             var menu = new ContextMenuStrip();
+            contextMenus.Add(menu);
             menu.Opening += (sender, e) =>
             {
                 var popup = Tools.Find(popupMenuKey) as PopupMenuTool;
@@ -695,6 +710,17 @@ namespace Infragistics.Win.UltraWinToolbars
                 if (popup != null) OnAfterToolCloseup(popup);
             };
             AttachContextMenu(control, menu);
+        }
+
+        protected override void Dispose(bool disposing)
+        {
+            if (disposing)
+                foreach (var menu in contextMenus)
+                {
+                    DisposeItems(menu.Items);
+                    menu.Dispose();
+                }
+            base.Dispose(disposing);
         }
 
         private static void AttachContextMenu(Control control, ContextMenuStrip menu)
@@ -748,7 +774,11 @@ namespace Infragistics.Win.UltraWinToolbars
             built = true;
             liveItems.Clear();
             foreach (var area in Areas)
-                foreach (var old in area.Controls.OfType<ToolStrip>().ToArray()) old.Dispose();
+                foreach (var old in area.Controls.OfType<ToolStrip>().ToArray())
+                {
+                    DisposeItems(old.Items);
+                    old.Dispose();
+                }
             // Within a dock area the strip added last is docked outermost, so rows are added from the inside out.
             foreach (var toolbar in Toolbars.List.OrderByDescending(t => t.DockedRow).ThenByDescending(t => t.DockedColumn))
             {
@@ -786,7 +816,7 @@ namespace Infragistics.Win.UltraWinToolbars
             foreach (var area in Areas)
             {
                 var strips = area.Controls.OfType<ToolStrip>().Where(s => ((UltraToolbar)s.Tag).Visible).ToList();
-                area.Visible = visible;
+                area.Visible = visible && strips.Count > 0;
                 if (area.Vertical) area.Width = strips.Sum(s => s.GetPreferredSize(Size.Empty).Width);
                 else area.Height = strips.Sum(s => s.GetPreferredSize(Size.Empty).Height);
             }
@@ -795,8 +825,19 @@ namespace Infragistics.Win.UltraWinToolbars
         /// <summary>Refills a menu with items for the instances of a popup tool.</summary>
         private void Fill(ToolStripItemCollection items, PopupMenuTool popup)
         {
-            items.Clear();
+            DisposeItems(items);
             foreach (var tool in popup.Tools.List) AddItems(items, tool, true, false);
+        }
+
+        /// <summary>Disposes the replaced menu items and their hosted text boxes.</summary>
+        private static void DisposeItems(ToolStripItemCollection items)
+        {
+            foreach (var item in items.Cast<ToolStripItem>().ToArray())
+            {
+                var dropDown = item as ToolStripDropDownItem;
+                if (dropDown != null && dropDown.HasDropDownItems) DisposeItems(dropDown.DropDownItems);
+                item.Dispose();
+            }
         }
 
         private void AddItems(ToolStripItemCollection items, ToolBase tool, bool menu, bool live)
@@ -820,7 +861,7 @@ namespace Infragistics.Win.UltraWinToolbars
             else if (tool is ComboBoxTool)
             {
                 var comboTool = (ComboBoxTool)tool;
-                var combo = new ToolStripComboBox();
+                var combo = new ToolComboBox();
                 combo.DropDownStyle = ComboBoxStyle.DropDownList;
                 if (tool.InstanceProps.Width > 0) combo.Width = tool.InstanceProps.Width;
                 combo.SelectedIndexChanged += (sender, e) => { if (!syncing) comboTool.SelectedIndex = combo.SelectedIndex; };
@@ -840,9 +881,9 @@ namespace Infragistics.Win.UltraWinToolbars
                     label.Available = tool.SharedProps.Visible;
                     items.Add(label);
                 }
-                var box = new ToolTextBox();
-                var host = new ToolStripControlHost(box);
-                box.Width = tool.InstanceProps.Width > 0 ? tool.InstanceProps.Width : 100;
+                var host = new ToolTextBoxHost();
+                var box = host.Control;
+                box.MinimumSize = new Size(tool.InstanceProps.Width > 0 ? tool.InstanceProps.Width : 100, 0);
                 box.TextChanged += (sender, e) => { if (!syncing) textTool.Text = box.Text; };
                 box.KeyDown += (sender, e) =>
                 {

@@ -267,6 +267,14 @@ Public Class cls_Config
         Catch Ex As Exception
             cls_Globals.Log("ERROR in 2142CC.cls_Config.LoadOptions (Unable to get 'BF2exePath') - " & Ex.Message, LogType.App_Errors)
         End Try
+        cls_Globals.cfg.IsBF2Installed = File.Exists(cls_Globals.cfg.BF2exePath)
+
+        Try
+            cls_Globals.cfg.EnableMDITabs = Convert.ToBoolean(GetCfgSetting("GUI_Options/EnableMDITabs"))
+            cls_Globals.SetTabbedMDIManager(cls_Globals.cfg.EnableMDITabs)
+        Catch Ex As Exception
+            cls_Globals.Log("ERROR in 2142CC.cls_Config.LoadOptions - Unable to get 'EnableMDITabs' - " & Ex.Message, LogType.App_Errors)
+        End Try
 
         Try
             str = GetCfgSetting("MinmizeToTray")
@@ -294,8 +302,8 @@ Public Class cls_Config
 
         Dim cb As ComboBoxTool = CType(cls_Globals.Forms.Form1.Toolbar_Actions.Tools("Profile"), ComboBoxTool)
         Dim btn As ButtonTool = CType(cls_Globals.Forms.Form1.Toolbar_Actions.Tools("Join"), ButtonTool)
-        cb.SharedProps.Visible = False
-        btn.SharedProps.Visible = False
+        cb.SharedProps.Visible = cls_Globals.cfg.IsBF2Installed
+        btn.SharedProps.Visible = cls_Globals.cfg.IsBF2Installed
 
         Try
             If cls_Globals.cfg.IsBF2Installed Then

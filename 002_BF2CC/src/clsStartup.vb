@@ -62,6 +62,9 @@ Public Class clsStartup
         ' main form is built.
         _fSplash.Show()
         _fSplash.Refresh()
+        ' Declining the EULA (shown from the splash) calls Application.Exit before any message
+        ' loop runs, which closes the splash but would not stop Application.Run below.
+        If _fSplash.IsDisposed Then Return
 
 		fMain = New Form1
 		fMain.Glo = gl

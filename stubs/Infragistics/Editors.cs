@@ -30,7 +30,7 @@ namespace Infragistics.Win.UltraWinEditors
         protected override void OnClick(EventArgs e)
         {
             var next = CheckState == CheckState.Checked ? CheckState.Unchecked : CheckState.Checked;
-            var args = new ValidateCheckStateEventArgs(CheckState, next);
+            var args = new ValidateCheckStateEventArgs(next);
             ValidateCheckState?.Invoke(this, args);
             CheckState = args.NewCheckState;
             base.OnClick(e);

@@ -78,16 +78,14 @@ namespace Infragistics.Win.UltraWinGrid
 
     public class BeforeRowsDeletedEventArgs : CancelEventArgs
     {
-        public BeforeRowsDeletedEventArgs(UltraGridRow[] rows, bool displayPromptMsg) { Rows = rows; DisplayPromptMsg = displayPromptMsg; }
+        public BeforeRowsDeletedEventArgs(UltraGridRow[] rows) { Rows = rows; }
         public UltraGridRow[] Rows { get; private set; }
-        public bool DisplayPromptMsg { get; set; }
     }
 
     public class BeforeCellUpdateEventArgs : CancelEventArgs
     {
-        public BeforeCellUpdateEventArgs(UltraGridCell cell, object newValue) { Cell = cell; NewValue = newValue; }
+        public BeforeCellUpdateEventArgs(UltraGridCell cell) { Cell = cell; }
         public UltraGridCell Cell { get; private set; }
-        public object NewValue { get; private set; }
     }
 
     // ---------------------------------------------------------------- layout settings
@@ -201,8 +199,7 @@ namespace Infragistics.Win.UltraWinGrid
     public class RowLayout
     {
         private readonly RowLayoutColumnInfosCollection columnInfos = new RowLayoutColumnInfosCollection();
-        public RowLayout(string key) { Key = key; }
-        public string Key { get; private set; }
+        public RowLayout(string key) { }
         public RowLayoutColumnInfosCollection ColumnInfos { get { return columnInfos; } }
     }
 
@@ -241,7 +238,6 @@ namespace Infragistics.Win.UltraWinGrid
     public class ColumnHeader : HeaderBase
     {
         internal ColumnHeader(UltraGridColumn column) { this.column = column; }
-        public UltraGridColumn Column { get { return column; } }
     }
 
     public class UltraGridColumn
@@ -369,8 +365,6 @@ namespace Infragistics.Win.UltraWinGrid
             }
         }
 
-        public bool Exists(string key) { return Find(key) != null; }
-
         /// <summary>Designer: registers the band's columns (merged into the bound columns by key).</summary>
         public void AddRange(object[] columns)
         {
@@ -398,8 +392,6 @@ namespace Infragistics.Win.UltraWinGrid
         internal readonly List<KeyValuePair<string, bool>> list = new List<KeyValuePair<string, bool>>();
 
         internal SortedColumnsCollection(UltraGridBand band) { this.band = band; }
-
-        public int Count { get { return list.Count; } }
 
         public void Clear()
         {
@@ -515,12 +507,10 @@ namespace Infragistics.Win.UltraWinGrid
         }
     }
 
-    public class BandsCollection : IEnumerable
+    public class BandsCollection
     {
         private readonly UltraGridLayout layout;
         internal BandsCollection(UltraGridLayout layout) { this.layout = layout; }
-
-        public int Count { get { return 1; } }
 
         /// <summary>Only the root band exists: index 0.</summary>
         public UltraGridBand this[int index]
@@ -544,8 +534,6 @@ namespace Infragistics.Win.UltraWinGrid
                 throw new ArgumentException("Key not found: " + key, "key");
             }
         }
-
-        public IEnumerator GetEnumerator() { yield return layout.RootBand; }
     }
 
     public class BandsSerializer
@@ -557,16 +545,16 @@ namespace Infragistics.Win.UltraWinGrid
         public void Add(UltraGridBand band) { layout.SetRootBand(band); }
     }
 
-    public class ValueListsCollection : IEnumerable
+    public class ValueListsCollection
     {
         private readonly List<ValueList> list = new List<ValueList>();
-        public int Count { get { return list.Count; } }
         public ValueList this[int index] { get { return list[index]; } }
         public ValueList Add(ValueList valueList) { list.Add(valueList); return valueList; }
-        public IEnumerator GetEnumerator() { return list.GetEnumerator(); }
     }
 
-    internal enum GridChange { Display, Settings, Columns, Sort, Rows }
+    /// <summary>What has to be shown again; changes made during BeginUpdate/BeginInit accumulate.</summary>
+    [Flags]
+    internal enum GridChange { Display = 1, Settings = 2, Columns = 4, Sort = 8, Rows = 16 }
 
     public class UltraGridLayout
     {
@@ -824,7 +812,6 @@ namespace Infragistics.Win.UltraWinGrid
 
         /// <summary>Deletes the data row; false when the deletion was cancelled.</summary>
         public bool Delete(bool displayPrompt) { return Owner.DeleteRows(new[] { this }, displayPrompt); }
-        public bool Delete() { return Delete(true); }
     }
 
     public class RowsCollection : IEnumerable
@@ -884,6 +871,7 @@ namespace Infragistics.Win.UltraWinGrid
         private bool rowsDirty, resort;
         private int initDepth, updateDepth;
         private bool bindPending;
+        private GridChange pending;
         internal readonly List<UltraGridRow> SelectedList = new List<UltraGridRow>();
 
         protected UltraGridBase()
@@ -917,7 +905,7 @@ namespace Infragistics.Win.UltraWinGrid
 
         public void EndUpdate()
         {
-            if (updateDepth > 0 && --updateDepth == 0) RefreshControl(GridChange.Columns);
+            if (updateDepth > 0 && --updateDepth == 0) FlushChanges();
         }
 
         public void BeginInit() { initDepth++; }
@@ -927,7 +915,7 @@ namespace Infragistics.Win.UltraWinGrid
             if (initDepth > 0 && --initDepth == 0)
             {
                 if (bindPending) Bind();
-                else RefreshControl(GridChange.Columns);
+                else OnLayoutChanged(GridChange.Columns);
             }
         }
 
@@ -950,7 +938,7 @@ namespace Infragistics.Win.UltraWinGrid
             }
             OnBound();
             if (Table != null) InitializeLayout?.Invoke(this, new InitializeLayoutEventArgs(layout));
-            RefreshControl(GridChange.Columns);
+            OnLayoutChanged(GridChange.Columns);
         }
 
         /// <summary>Called after a new data source is bound, before InitializeLayout.</summary>
@@ -1047,15 +1035,26 @@ namespace Infragistics.Win.UltraWinGrid
 
         internal void OnLayoutChanged(GridChange change)
         {
-            if (change == GridChange.Sort) lock (sync) { rowsDirty = resort = true; }
-            if (change == GridChange.Rows) lock (sync) { rowsDirty = true; }
-            if (IsUpdating) return;
+            lock (sync)
+            {
+                if ((change & GridChange.Sort) != 0) rowsDirty = resort = true;
+                if ((change & GridChange.Rows) != 0) rowsDirty = true;
+                pending |= change;
+            }
+            if (!IsUpdating) FlushChanges();
+        }
+
+        // Shows the accumulated changes, on the control's thread.
+        private void FlushChanges()
+        {
             if (InvokeRequired)
             {
-                if (IsHandleCreated) BeginInvoke(new Action(() => RefreshControl(change)));
+                if (IsHandleCreated) BeginInvoke(new Action(FlushChanges));
                 return;
             }
-            RefreshControl(change);
+            GridChange change;
+            lock (sync) { change = pending; pending = 0; }
+            if (change != 0 && !IsUpdating) RefreshControl(change);
         }
 
         /// <summary>Shows the current rows/columns/settings.</summary>
@@ -1200,6 +1199,9 @@ namespace Infragistics.Win.UltraWinGrid
         private sealed class GridView : DataGridView
         {
             public GridView() { DoubleBuffered = true; }
+
+            // The view has no DataSource (virtual mode); Mono re-binds here and commits the open editor.
+            protected override void OnBindingContextChanged(EventArgs e) { }
         }
 
         public Selected Selected { get { return selected; } }
@@ -1224,12 +1226,6 @@ namespace Infragistics.Win.UltraWinGrid
             {
                 var p = dgv.CurrentCellAddress;
                 return p.Y >= 0 && p.Y < visible.Count ? visible[p.Y] : null;
-            }
-            set
-            {
-                if (value == null) return;
-                var col = dgv.CurrentCell != null ? dgv.CurrentCell.OwningColumn : FirstVisibleColumn();
-                if (col != null) MakeCurrent(value, col);
             }
         }
 
@@ -1282,10 +1278,10 @@ namespace Infragistics.Win.UltraWinGrid
 
         internal override bool DeleteRows(UltraGridRow[] rows, bool displayPrompt)
         {
-            var e = new BeforeRowsDeletedEventArgs(rows, displayPrompt);
+            var e = new BeforeRowsDeletedEventArgs(rows);
             BeforeRowsDeleted?.Invoke(this, e);
             if (e.Cancel) return false;
-            if (e.DisplayPromptMsg && MessageBox.Show(this, "You have selected " + rows.Length + " row(s) for deletion.\nChoose Yes to delete the row(s) or No to exit.",
+            if (displayPrompt && MessageBox.Show(this, "You have selected " + rows.Length + " row(s) for deletion.\nChoose Yes to delete the row(s) or No to exit.",
                     "Delete Rows", MessageBoxButtons.YesNo, MessageBoxIcon.Question) != DialogResult.Yes)
                 return false;
             if (dgv.IsCurrentCellInEditMode) dgv.CancelEdit();
@@ -1297,7 +1293,7 @@ namespace Infragistics.Win.UltraWinGrid
 
         internal override void SetCellValue(UltraGridCell cell, object value)
         {
-            var e = new BeforeCellUpdateEventArgs(cell, value);
+            var e = new BeforeCellUpdateEventArgs(cell);
             cell.BeginPending(value);
             try { BeforeCellUpdate?.Invoke(this, e); }
             finally { cell.EndPending(); }
@@ -1328,9 +1324,9 @@ namespace Infragistics.Win.UltraWinGrid
             applying = true;
             try
             {
-                if (change >= GridChange.Settings) ApplySettings();
-                if (change == GridChange.Columns) BuildColumns();
-                if (change >= GridChange.Settings) ShowRows();
+                if (change != GridChange.Display) ApplySettings();
+                if ((change & GridChange.Columns) != 0) BuildColumns();
+                if (change != GridChange.Display) ShowRows();
                 dgv.Invalidate();
             }
             finally { applying = false; }
@@ -1358,7 +1354,9 @@ namespace Infragistics.Win.UltraWinGrid
             caption.Visible = DisplayLayout.CaptionVisible != DefaultableBoolean.False && !string.IsNullOrEmpty(Text);
 
             var add = o.AllowAddNew;
-            bool canAdd = add == AllowAddNew.Yes || add == AllowAddNew.TemplateOnBottom || add == AllowAddNew.FixedAddRowOnTop || !DisplayLayout.AddNewBox.Hidden;
+            // A template row (here: an add button at its place) or a visible AddNewBox; Yes alone has no add UI.
+            bool canAdd = add == AllowAddNew.TemplateOnBottom || add == AllowAddNew.FixedAddRowOnTop
+                || (!DisplayLayout.AddNewBox.Hidden && add != AllowAddNew.No);
             addButton.Visible = canAdd && Table != null;
             addButton.Dock = add == AllowAddNew.FixedAddRowOnTop ? DockStyle.Top : DockStyle.Bottom;
             addButton.Text = DisplayLayout.RootBand.AddButtonCaption ?? "Add new row";
@@ -1443,14 +1441,22 @@ namespace Infragistics.Win.UltraWinGrid
 
         private DataGridViewColumn FirstVisibleColumn()
         {
-            return dgv.Columns.GetFirstColumn(DataGridViewElementStates.Visible);
+            return dgv.Columns.Cast<DataGridViewColumn>().Where(c => c.Visible).OrderBy(c => c.DisplayIndex).FirstOrDefault();
         }
 
         private void MakeCurrent(UltraGridRow row, DataGridViewColumn col)
         {
             int index = visible.IndexOf(row);
             if (index < 0 || index >= dgv.RowCount || !col.Visible) return;
-            Defer(() => { try { dgv.CurrentCell = dgv[col.Index, index]; } catch (InvalidOperationException) { } });
+            Defer(() =>
+            {
+                // Moving the current cell must not change the selected rows.
+                syncingSelection = true;
+                try { dgv.CurrentCell = dgv[col.Index, index]; }
+                catch (InvalidOperationException) { }
+                finally { syncingSelection = false; }
+                ShowSelection();
+            });
         }
 
         private bool inViewEvent;
@@ -1491,7 +1497,8 @@ namespace Infragistics.Win.UltraWinGrid
             if (col.IsDropDown)
             {
                 int i = col.ValueList.ValueListItems.IndexOfText(Convert.ToString(value));
-                value = i >= 0 ? col.ValueList.ValueListItems[i].DataValue : null;
+                if (i < 0) return;
+                value = col.ValueList.ValueListItems[i].DataValue;
             }
             if (col.IsCheckBox || col.IsDropDown ? ValueListItemsCollection.SameValue(cell.Value, value)
                                                  : string.Equals(cell.Text, Convert.ToString(value), StringComparison.Ordinal)) return;
@@ -1812,8 +1819,8 @@ namespace Infragistics.Win.UltraWinGrid
 
         public event EventHandler ValueChanged;
 
-        public string DisplayMember { get { return displayMember; } set { displayMember = value ?? ""; RefreshControl(GridChange.Rows); } }
-        public string ValueMember { get { return valueMember; } set { valueMember = value ?? ""; RefreshControl(GridChange.Rows); } }
+        public string DisplayMember { get { return displayMember; } set { displayMember = value ?? ""; OnLayoutChanged(GridChange.Rows); } }
+        public string ValueMember { get { return valueMember; } set { valueMember = value ?? ""; OnLayoutChanged(GridChange.Rows); } }
 
         public UltraComboStyle DropDownStyle
         {

@@ -148,7 +148,6 @@ namespace Infragistics.Win
             set { displayText = value; }
         }
         public Appearance Appearance { get; set; }
-        public override string ToString() { return DisplayText; }
     }
 
     public class ValueListItemsCollection : IEnumerable
@@ -202,12 +201,7 @@ namespace Infragistics.Win
 
     public class ValidateCheckStateEventArgs : EventArgs
     {
-        public ValidateCheckStateEventArgs(CheckState current, CheckState newState)
-        {
-            CurrentCheckState = current;
-            NewCheckState = newState;
-        }
-        public CheckState CurrentCheckState { get; private set; }
+        public ValidateCheckStateEventArgs(CheckState newState) { NewCheckState = newState; }
         public CheckState NewCheckState { get; set; }
     }
 

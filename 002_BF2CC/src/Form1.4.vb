@@ -374,6 +374,7 @@ Partial Public Class Form1
                 cls_Globals.cfg.BF2exePath = f.txtBF2Path.Text
                 cls_Globals.cfg.UsePBKicks = f.chkUsePBKicks.Checked                            'Added user preference to use PunkBuster or kick command when kicking players. Default is False.
                 cls_Globals.cfg.MinimizeToTray = f.chkMinimizeToTray.Checked                    'Added user preference to minimize to tray instead of task bar.
+                cls_Globals.cfg.EnableMDITabs = f.chkEnableMDITabs.Checked
             End With
         Catch ex As Exception
             cls_Globals.Log("ERROR in 2142CC.Form1.SaveButtonClicked - " & ex.Message, LogType.App_Errors)
@@ -544,6 +545,37 @@ Partial Public Class Form1
 
 
     '================================================================================
+    ' Hidden test button: lists the server's banned keys and addresses in the log
+    '================================================================================
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Try
+            For Each s As String In Comm.Player.GetBannedKeys(Comm.Token)
+                cls_Globals.Log("Banned Key: " & s, LogType.Debug_Messages)
+            Next
+            For Each s As String In Comm.Player.GetBannedAddresses(Comm.Token)
+                cls_Globals.Log("Banned Address: " & s, LogType.Debug_Messages)
+            Next
+        Catch ex As Exception
+            cls_Globals.Log("ERROR in 2142CC.Form1.Button2_Click - " & ex.Message, LogType.App_Errors)
+        End Try
+    End Sub
+
+
+    '================================================================================
+    ' Hidden test button: lists the PunkBuster screenshots in the log
+    '================================================================================
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        Try
+            For Each s As String In Comm.PunkBuster.GetListScreenshots(Comm.Token, "pb000000.png")
+                cls_Globals.Log("PB Screenshot: " & s, LogType.Debug_Messages)
+            Next
+        Catch ex As Exception
+            cls_Globals.Log("ERROR in 2142CC.Form1.Button4_Click - " & ex.Message, LogType.App_Errors)
+        End Try
+    End Sub
+
+
+    '================================================================================
     ' Stores the persisted info of each MDI tab
     '================================================================================
     Private Sub UltraTabbedMdiManager_StoreTab(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinTabbedMdi.StoreTabEventArgs) Handles UltraTabbedMdiManager.StoreTab
@@ -572,6 +604,13 @@ Partial Public Class Form1
                 cls_Threads.GetServerSettings()
             Case "VOIP"
                 cls_Globals.Forms.Form1.Glo.Threads.GetVOIPSettings()
+            Case "Slots"
+                If cls_Globals.Forms.frmSlots Is Nothing Then
+                    Dim frm As New frmSlots
+                    frm.MdiParent = cls_Globals.Forms.Form1
+                    cls_Globals.Forms.frmSlots = frm
+                    frm.Show()
+                End If
         End Select
     End Sub
 #End Region

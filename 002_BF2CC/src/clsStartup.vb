@@ -76,6 +76,9 @@ Public Class clsStartup
         frmLog = New ctlLog
         cls_Globals._ctlLog = frmLog
         cls_Globals._ctlLog.Glo = gl
+        ' The daemon log polling posts to the log grid (BeginInvoke) before the Log screen hosts
+        ' this control, so it gets its window handle here.
+        Dim logHandle As IntPtr = frmLog.Handle
 
         ' Start our application...
         Try

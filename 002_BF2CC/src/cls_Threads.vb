@@ -180,6 +180,18 @@ Partial Public Class cls_Threads
             Log("ERROR in 2142CC.cls_Threads.FillMapControl - " & ex.Message, LogType.App_Errors)
         End Try
     End Sub
+    ''' <summary>
+    ''' Waits like Thread.Join on the UI thread but keeps its messages flowing, so that the
+    ''' worker's Form1.Invoke calls (log, status) run instead of blocking until the timeout.
+    ''' </summary>
+    Public Shared Function JoinPumping(ByVal t As Thread, ByVal ms As Integer) As Boolean
+        Dim until As DateTime = DateTime.Now.AddMilliseconds(ms)
+        Do Until t.Join(20)
+            If DateTime.Now > until Then Return False
+            Application.DoEvents()
+        Loop
+        Return True
+    End Function
     Private Delegate Sub dSetDataSource()
     Private Delegate Sub dSetMaxPlayers(ByVal grd As Infragistics.Win.UltraWinGrid.UltraGrid)
     Private Shared Sub SetMapControlDataSource()

@@ -381,8 +381,9 @@ Public Class ctlLog
                     PostMessageA(txtLog.Handle, WM_VSCROLL, SB_THUMBPOSITION + (&H10000 * (MaxVal)), 0)
                 End If
             End If
-        Catch ex As DllNotFoundException
-            ' No user32 (Mono on Linux): scroll through the text box itself.
+        Catch ex As TypeLoadException
+            ' No user32 (Mono on Linux: a missing library or entry point): scroll through the
+            ' text box itself.
             txtLog.SelectionStart = txtLog.TextLength
             txtLog.ScrollToCaret()
         End Try

@@ -97,9 +97,9 @@ Public Class ctlMapChange
                     t.IsBackground = True
                     t.Start()
 
-                    ' Join blocks the UI for up to cfg.Timeout. The worker is not stopped, so the
-                    ' change can still take effect after this timeout message.
-                    If Not t.Join(cfg.Timeout) Then
+                    ' Waits up to cfg.Timeout. The worker is not stopped, so the change can still
+                    ' take effect after this timeout message.
+                    If Not cls_Threads.JoinPumping(t, cfg.Timeout) Then
                         SetStatusText("Unable to Change Maps!", True, 3000)
                         Application.DoEvents()
                         Log("ERROR in 2142CC.ctlMapChange.UltraToolbarsManager_ToolClick - TIMEOUT Error Changing Maps " _
@@ -114,7 +114,7 @@ Public Class ctlMapChange
                     t.IsBackground = True
                     t.Start()
 
-                    If Not t.Join(cfg.Timeout) Then
+                    If Not cls_Threads.JoinPumping(t, cfg.Timeout) Then
                         SetStatusText("Unable to Set Next Map!", True, 3000)
                         Application.DoEvents()
                         Log("ERROR in 2142CC.ctlMapChange.UltraToolbarsManager_ToolClick - TIMEOUT Error Setting Next Map" _

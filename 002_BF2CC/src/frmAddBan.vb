@@ -406,8 +406,9 @@ Public Class frmAddBan
         Try
             Dim iData As IDataObject = Clipboard.GetDataObject()
 
-            ' Determines whether the data is in a format you can use.
-            If (iData.GetDataPresent(DataFormats.Text)) Then
+            ' Determines whether the data is in a format you can use. Mono gives Nothing for an
+            ' empty clipboard.
+            If iData IsNot Nothing AndAlso iData.GetDataPresent(DataFormats.Text) Then
 
                 Return iData.GetData(DataFormats.Text).ToString
 

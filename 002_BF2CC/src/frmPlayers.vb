@@ -894,6 +894,7 @@ Partial Public Class frmPlayers
             r1.Password = password.Trim
             r1.Notes = "(" & username & ")"
             r1.GroupName = "Administrators"
+            r1.IsEnabled = True
 
             ds.Users.AddUsersRow(r1)
 
@@ -1075,7 +1076,13 @@ Partial Public Class frmPlayers
 
             th.IsBackground = True
             th.Start()
-            If Not th.Join(cls_Globals.cfg.Timeout) Then
+            ' The wait pumps messages: the thread logs through Form1.Invoke, which a plain Join on
+            ' this UI thread would hold up until the time-out.
+            Dim until As DateTime = DateTime.Now.AddMilliseconds(cls_Globals.cfg.Timeout)
+            Do While Not th.Join(50) AndAlso DateTime.Now < until
+                Application.DoEvents()
+            Loop
+            If th.IsAlive Then
                 Dim sErrorMesg As String = "Unable to Switch """ & Name & """ Command Timed Out"
                 cls_Globals.SetStatusText(sErrorMesg, True, 3000)
 

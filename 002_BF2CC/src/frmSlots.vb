@@ -123,10 +123,10 @@ Public Class frmSlots
             Dim fs As New IO.StreamReader(ImportFile)
             Dim sIn As String = fs.ReadToEnd
             fs.Close()
-            ' Split on CR only; the LF left at the start of each piece is stripped below. For
-            ' example, "a" CR LF "b" CR LF gives "a", LF "b" and LF, which become "a", "b" and an
-            ' empty line that is skipped.
-            Dim sLines() As String = sIn.Split(New [Char]() {ControlChars.Cr})
+            ' Split on CR and on LF, so files with either line end (Export writes the system's)
+            ' import. For example, "a" CR LF "b" CR LF gives "a", "", "b", "" and "", and the
+            ' empty lines are skipped.
+            Dim sLines() As String = sIn.Split(New [Char]() {ControlChars.Cr, ControlChars.Lf})
             Dim Line As String
 
             For Each Line In sLines

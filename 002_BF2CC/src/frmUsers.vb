@@ -122,7 +122,7 @@ Public Class frmUsers
 
             'Always pass these parameters to the User.SaveUsers method no matter what!
             dsUsers.AcceptChanges()
-            Comm.User.SaveUsers(Comm.Token, UntypeDataset(dsUsers))
+            Comm.User.SaveUsers(Comm.Token, dsUsers)
             Msg = "User Accounts have been Successfully Updated"
             SetStatusText(Msg, True, 3000)
             Log(Msg, LogType.Admin_Messages)

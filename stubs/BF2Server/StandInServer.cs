@@ -462,11 +462,11 @@ namespace BF2Server {
 					p.Height += height;
 					return "";
 				case "banplayer": {
-					// id method perm|round|minutes reason...
+					// id method perm|round|seconds reason...
 					string[] b = rest.Split(new[] { ' ' }, 4);
-					int minutes;
+					int seconds;
 					if ((p = FindPlayer(b)) == null || b.Length < 3 || (b[1] != "Key" && b[1] != "Address")) return "Invalid arguments\n";
-					string period = b[2] == "perm" || b[2] == "round" ? b[2] : int.TryParse(b[2], out minutes) ? (minutes * 60).ToString(Inv) : null;
+					string period = b[2] == "perm" || b[2] == "round" ? b[2] : int.TryParse(b[2], out seconds) ? seconds.ToString(Inv) : null;
 					if (period == null) return "Invalid ban time\n";
 					_bans.Add(new[] { BanTime(DateTime.UtcNow), p.Name, b[1], period, p.Ip, p.Hash, p.ProfileId.ToString(Inv),
 						session.AdminName != "" ? session.AdminName : "Admin", b.Length > 3 ? b[3] : "" });

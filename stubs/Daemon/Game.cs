@@ -40,7 +40,24 @@ namespace Daemon {
 	public class MapSvc : Svc, IMap {
 		readonly IMap _m;
 		public MapSvc(Connection con) { _m = new L.Map(con); }
-		public dsdMapInfo GetMapList(string Token) { State.User(Token); return _m.GetMapList(Token); }
+
+		/// <summary>
+		/// The server's running list, and as available maps the levels installed beside the game
+		/// server: maps.xml in the daemon's folder (AvailMapList rows, as in the client's Maps.xml).
+		/// </summary>
+		public dsdMapInfo GetMapList(string Token) {
+			State.User(Token);
+			dsdMapInfo ds = _m.GetMapList(Token);
+			string file = System.IO.Path.Combine(LorlaLio.BF2.Server.Util.Path.RootPath, "maps.xml");
+			if (System.IO.File.Exists(file)) {
+				dsdMapInfo installed = new dsdMapInfo();
+				installed.ReadXml(file);
+				ds.Merge(installed.AvailMapList);
+				ds.AcceptChanges();
+			}
+			return ds;
+		}
+
 		public void SetNextMap(string Token, int MapIndex) { State.User(Token, "r_ChangeMap"); _m.SetNextMap(Token, MapIndex); }
 		public int GetNextMap(string Token) { State.User(Token); return _m.GetNextMap(Token); }
 		public int GetCurrentMap(string Token) { State.User(Token); return _m.GetCurrentMap(Token); }

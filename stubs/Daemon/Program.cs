@@ -5,9 +5,10 @@
 // (stubs/BF2Server). "Running" the game server means holding that link open.
 //
 //   mono Daemon.exe [-port 4712] [-rcon-host 127.0.0.1] [-rcon-port 4711] [-rcon-password admin]
-//                   [-profiles Profiles] [-admin admin] [-password admin]
+//                   [-profiles Profiles] [-admin admin] [-password admin] [-version 200]
 // -profiles is the profile folder (Util.Path.RootPath; log and chat files go to its "logs"
-// folder); -admin/-password seed the one account, in group Administrators. It runs until killed.
+// folder; a maps.xml there lists the maps installed on the game server); -admin/-password seed the one account, in group Administrators; -version is the
+// daemon's version, the only client version it accepts. It runs until killed.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -23,17 +24,18 @@ namespace Daemon {
 		static int Main(string[] args) {
 			Dictionary<string, string> a = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase) {
 				{"port", "4712"}, {"rcon-host", "127.0.0.1"}, {"rcon-port", "4711"}, {"rcon-password", "admin"},
-				{"profiles", "Profiles"}, {"admin", "admin"}, {"password", "admin"},
+				{"profiles", "Profiles"}, {"admin", "admin"}, {"password", "admin"}, {"version", "200"},
 			};
 			for (int i = 0; i + 1 < args.Length; i += 2) {
 				if (!args[i].StartsWith("-") || !a.ContainsKey(args[i].Substring(1))) {
-					Console.Error.WriteLine("usage: Daemon [-port N] [-rcon-host H] [-rcon-port N] [-rcon-password P] [-profiles folder] [-admin name] [-password P]");
+					Console.Error.WriteLine("usage: Daemon [-port N] [-rcon-host H] [-rcon-port N] [-rcon-password P] [-profiles folder] [-admin name] [-password P] [-version N]");
 					return 2;
 				}
 				a[args[i].Substring(1)] = args[i + 1];
 			}
 
 			LorlaLio.BF2.Server.Util.Path.RootPath = System.IO.Path.GetFullPath(a["profiles"]);
+			State.Version = a["version"];
 			State.Init(string.Join(" ", args), a["admin"], a["password"],
 				a["rcon-host"], int.Parse(a["rcon-port"]), a["rcon-password"]);
 

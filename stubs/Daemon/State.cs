@@ -14,9 +14,10 @@ using LorlaLio.BF2.Server.Util;
 
 namespace Daemon {
 	static class State {
-		public const string Version = "200";
+		public static string Version = "200";
 		public const string AdminGroup = "Administrators";
 		public const int SessionTimeoutSeconds = 120;
+		public const int KickGraceSeconds = 6;
 		public const string ModName = "bf2142";
 
 		/// <summary>
@@ -70,7 +71,9 @@ namespace Daemon {
 			DaemonInfo.DaemonInfo.Rows.Add(NewRow(DaemonInfo.DaemonInfo, "NetSettingsLocked", false, "DemoRecordingLocked", false,
 				"DaemonArgsPassed", args, "PlayerLimit", 64, "ModName", ModName));
 			DaemonInfo.AcceptChanges();
-			AutoAdmin.AutoAdmin.Rows.Add(NewRow(AutoAdmin.AutoAdmin, "AutoAdminID", 1));
+			// Thresholds start inside the ranges the client's auto-admin form accepts (its own fallbacks).
+			AutoAdmin.AutoAdmin.Rows.Add(NewRow(AutoAdmin.AutoAdmin, "AutoAdminID", 1, "SmartBalanceThreshold", 2,
+				"IdleKickMinutes", 5, "HighPingThreshold", 350, "NegativeScoreKickThreshold", -10));
 			AutoAdmin.AcceptChanges();
 
 			if (!File.Exists(LorlaLio.BF2.Server.Util.Profile.GetProfileFilename("default")))
@@ -209,19 +212,25 @@ namespace Daemon {
 		}
 
 		/// <summary>
-		/// Ends every session of the user; the client that owns one leaves on log type 107.
+		/// Ends every session of the user. The client that owns one leaves on log type 107; the
+		/// sessions end KickGraceSeconds after that entry, so that client, which polls the log
+		/// every few seconds, can still read it.
 		/// </summary>
 		public static void Disconnect(string byUser, string user) {
-			int n;
-			lock (Sync) {
-				List<string> tokens = Sessions.Where(s => string.Equals(s.Value.User, user, StringComparison.OrdinalIgnoreCase)).Select(s => s.Key).ToList();
-				tokens.ForEach(t => Sessions.Remove(t));
-				n = tokens.Count;
-			}
-			if (n == 0)
+			List<string> tokens;
+			lock (Sync)
+				tokens = Sessions.Where(s => string.Equals(s.Value.User, user, StringComparison.OrdinalIgnoreCase)).Select(s => s.Key).ToList();
+			if (tokens.Count == 0)
 				throw new ApplicationException(user + " is not connected.");
 			AddLog(107, "Session disconnected: " + user, byUser);
-			AddLog(104, "Sessions changed", byUser);
+			Thread t = new Thread(() => {
+				Thread.Sleep(KickGraceSeconds * 1000);
+				lock (Sync)
+					tokens.ForEach(k => Sessions.Remove(k));
+				AddLog(104, "Sessions changed", byUser);
+			});
+			t.IsBackground = true;
+			t.Start();
 		}
 
 		public static void ChangePassword(string token, string currentHash, string newHash) {

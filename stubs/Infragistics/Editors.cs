@@ -132,6 +132,7 @@ namespace Infragistics.Win.UltraWinEditors
         private int checkedIndex = -1;
         private Point itemOrigin;
         private int itemSpacingVertical;
+        private bool initializing;
 
         public UltraOptionSet()
         {
@@ -159,7 +160,8 @@ namespace Infragistics.Win.UltraWinEditors
             get { return checkedIndex; }
             set
             {
-                if (value < -1 || value >= items.Count) value = -1;
+                // While initializing, the designer may set the index before it adds the items.
+                if (value < -1 || (value >= items.Count && !initializing)) value = -1;
                 if (checkedIndex == value) return;
                 checkedIndex = value;
                 for (int i = 0; i < buttons.Count; i++) buttons[i].Checked = i == value;
@@ -177,8 +179,13 @@ namespace Infragistics.Win.UltraWinEditors
 
         protected virtual void OnValueChanged(EventArgs e) { ValueChanged?.Invoke(this, e); }
 
-        public void BeginInit() { }
-        public void EndInit() { }
+        public void BeginInit() { initializing = true; }
+
+        public void EndInit()
+        {
+            initializing = false;
+            if (checkedIndex >= items.Count) CheckedIndex = -1;
+        }
 
         protected override void OnLayout(LayoutEventArgs levent)
         {
@@ -198,7 +205,7 @@ namespace Infragistics.Win.UltraWinEditors
                 buttons.Add(b);
                 Controls.Add(b);
             }
-            if (checkedIndex >= items.Count) CheckedIndex = -1;
+            if (!initializing && checkedIndex >= items.Count) CheckedIndex = -1;
             LayoutButtons();
         }
 

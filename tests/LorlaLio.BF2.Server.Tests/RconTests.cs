@@ -119,7 +119,7 @@ namespace LorlaLio.BF2.Server.Tests {
 		public void BanByKeyThenUnban() {
 			Local.Player players = new Local.Player(Con);
 			new Local.Chat(Con).SetAdminName("", "Boss");
-			players.BanPlayerByKey("", 1, "30", "camping");
+			players.BanPlayerByKey("", 1, "1800", "camping");
 
 			DataSet bans = new DataSet();
 			bans.ReadXml(new StringReader(players.GetBanHistory("")));

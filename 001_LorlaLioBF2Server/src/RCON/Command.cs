@@ -615,7 +615,7 @@ namespace LorlaLio.BF2.Server.RCON {
 
 		/// <summary>
 		/// Bans and removes the player; method "Key" bans the key hash, "Address" the IP.
-		/// banTime is "perm" or minutes.
+		/// banTime is "perm" or seconds (the client sends the minutes typed times 60).
 		/// </summary>
 		public void BanPlayer(int playerID, string method, string banTime, string reason) {
 			Script("banplayer " + playerID + " " + method + " " + banTime + " " + reason);

@@ -1,7 +1,6 @@
 using System;
 using System.IO;
 using System.Net.Sockets;
-using System.Security.Cryptography;
 using System.Text;
 
 namespace LorlaLio.BF2.Server.RCON {
@@ -61,7 +60,7 @@ namespace LorlaLio.BF2.Server.RCON {
 						return false;
 					}
 
-					Write(stream, "login " + Md5Hex(seed + password) + "\n");
+					Write(stream, "login " + Util.Password.GenerateMD5Hash(seed + password) + "\n");
 					string answer = ReadUntil(reader, '\n');
 					if (answer == null || !answer.StartsWith("Authentication successful")) {
 						client.Close();
@@ -132,16 +131,6 @@ namespace LorlaLio.BF2.Server.RCON {
 				buffer.WriteByte((byte) b);
 			}
 			return null;
-		}
-
-		internal static string Md5Hex(string text) {
-			using (MD5 md5 = MD5.Create()) {
-				byte[] hash = md5.ComputeHash(Encoding.UTF8.GetBytes(text));
-				StringBuilder sb = new StringBuilder();
-				foreach (byte h in hash)
-					sb.Append(h.ToString("x2"));
-				return sb.ToString();
-			}
 		}
 	}
 }

@@ -2038,6 +2038,9 @@ Partial Public Class cls_Globals
 
                 Dim dsTmp As DataSet
                 dsTmp = Profile.GenerateDefaultProfile(strFile, "")
+                ' The bound row can be held in an edit; its proposed values would hide the
+                ' merged ones, so the edit is ended first.
+                Forms.frmServerSettings.ctlServerSettings.BindingContext(Forms.frmServerSettings.dsGameInfo.GameInfo).EndCurrentEdit()
                 Forms.frmServerSettings.dsGameInfo.Merge(dsTmp.Tables("GameInfo"))
 
                 'Do NOT Enable Dashboard Save and Discard Button when changes are applied for a local BF2 con file since it's immediately saved

@@ -128,6 +128,16 @@ Public Class ctlLog
             Return False
         End If
 
+        ' The lock below is held across Form1.Invoke: a call from another thread runs on the UI
+        ' thread, so that the UI thread never waits for the lock while its holder waits for it.
+        If Forms.Form1.InvokeRequired Then
+            Try
+                Return CBool(Forms.Form1.Invoke(New dLog(AddressOf Log), New Object() {str, LogType}))
+            Catch ex As Exception
+                Return False
+            End Try
+        End If
+
         ' Drops the daemon's banner line so it never reaches the log.
         If str.IndexOf("*** Server Powered By 2142cc Daemon - www.daemon-site.example ***") > -1 Then
             Return False
@@ -255,6 +265,16 @@ Public Class ctlLog
 
         If cls_Globals._ctlLog Is Nothing Then
             Return False
+        End If
+
+        ' The lock below is held across Form1.Invoke: a call from another thread runs on the UI
+        ' thread, so that the UI thread never waits for the lock while its holder waits for it.
+        If Forms.Form1.InvokeRequired Then
+            Try
+                Return CBool(Forms.Form1.Invoke(New dChatLog(AddressOf ChatLog), New Object() {str, LogType, IsServerChatHistory, ShowTimeStamp}))
+            Catch ex As Exception
+                Return False
+            End Try
         End If
 
         If str.IndexOf("*** Server Powered By 2142cc Daemon - www.daemon-site.example ***") > -1 Then

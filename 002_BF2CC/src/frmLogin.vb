@@ -21,6 +21,10 @@ Public Class frmLogin
     End Property
     Private fSplash As Windows.Forms.Form
     Public _ExitApp As DialogResult
+    ''' <summary>
+    ''' Set before Application.Exit, which on Mono raises this form's Closing again.
+    ''' </summary>
+    Private _Exiting As Boolean
     Private _PasswordWidth As Long
     Private _PasswordLeft As Long
     Private _Glo As cls_Globals
@@ -332,6 +336,7 @@ Public Class frmLogin
     ''' cancels.
     ''' </summary>
     Private Sub frmLogin_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+        If _Exiting Then Exit Sub
         'save servers.xml file
         dsServerLogins.WriteXml(Application.StartupPath & "\XML\Servers.xml")
         _Config.SetCfgSetting("LastServer", CStr(cboServers.Value))
@@ -339,6 +344,7 @@ Public Class frmLogin
         If cfg.IsConnected Then Exit Sub 'if we are connected, don't quit
 
         If _ExitApp = DialogResult.Abort Then
+            _Exiting = True
             Application.Exit()
             Exit Sub
         End If
@@ -349,6 +355,7 @@ Public Class frmLogin
             Dim res As DialogResult = MessageBox.Show("Are you sure you want to Quit the 2142cc Client?", AppName, _
                            MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
             If res = DialogResult.Yes Then
+                _Exiting = True
                 Application.Exit()
             Else
                 ' Cancelling keeps the login window open.

@@ -1076,13 +1076,8 @@ Partial Public Class frmPlayers
 
             th.IsBackground = True
             th.Start()
-            ' The wait pumps messages: the thread logs through Form1.Invoke, which a plain Join on
-            ' this UI thread would hold up until the time-out.
-            Dim until As DateTime = DateTime.Now.AddMilliseconds(cls_Globals.cfg.Timeout)
-            Do While Not th.Join(50) AndAlso DateTime.Now < until
-                Application.DoEvents()
-            Loop
-            If th.IsAlive Then
+            ' The wait pumps messages: the thread logs through Form1.Invoke.
+            If Not cls_Threads.JoinPumping(th, cls_Globals.cfg.Timeout) Then
                 Dim sErrorMesg As String = "Unable to Switch """ & Name & """ Command Timed Out"
                 cls_Globals.SetStatusText(sErrorMesg, True, 3000)
 

@@ -125,9 +125,10 @@ Public Module Driver
         End Try
     End Function
 
-    ''' <summary>Waits for an open form of type T, shown and loaded.</summary>
+    ''' <summary>Waits for an open form of type T, shown and loaded (Mono's Form sets shown_raised after Load).</summary>
     Public Function WaitForForm(Of T As Form)(Optional ByVal seconds As Integer = 30) As T
-        Return WaitFor(Function() OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible), seconds, GetType(T).Name)
+        Dim shown = GetType(Form).GetField("shown_raised", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return WaitFor(Function() OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible AndAlso CBool(shown.GetValue(f))), seconds, GetType(T).Name)
     End Function
 
     Public Function WaitFor(Of T)(ByVal value As Func(Of T), Optional ByVal seconds As Integer = 30, Optional ByVal what As String = "condition") As T
@@ -135,9 +136,21 @@ Public Module Driver
         Do
             Dim v As T = value()
             If v IsNot Nothing AndAlso Not (TypeOf v Is Boolean AndAlso Not CBool(CObj(v))) Then Return v
-            If DateTime.Now > until Then Throw New TimeoutException("Timed out waiting for " & what)
+            If DateTime.Now > until Then Throw New TimeoutException("Timed out waiting for " & what & Seen())
             Thread.Sleep(100)
         Loop
+    End Function
+
+    ''' <summary>The message boxes shown and the end of the client's log, to tell why a wait failed.</summary>
+    Private Function Seen() As String
+        Dim log As String = ""
+        Try
+            log = LogText()
+        Catch ex As Exception
+        End Try
+        SyncLock Shown
+            Return vbCrLf & "Boxes: " & String.Join(" | ", Shown) & vbCrLf & "Log: " & log.Substring(Math.Max(0, log.Length - 2000))
+        End SyncLock
     End Function
 
     ''' <summary>Runs an action on the thread that owns the control, and waits for it.</summary>

@@ -66,14 +66,58 @@ Public Class Login
                  End Sub)
         Dim f = WaitForForm(Of frmLogin)()
         WaitFor(Function() f.txtIP.Text <> "", 10, "the seeded server entry")
-        UI(f, Sub()
-                  f.optConnectionType.Value = connectionType
-                  If user IsNot Nothing Then f.txtUsername.Text = user
-                  f.txtIP.Text = "127.0.0.1"
-                  f.txtPort.Text = CStr(port)
-                  f.txtPassword.Text = pw
-              End Sub)
+        ' The window may still be loading its last server into the bound fields: as a user who
+        ' looks before clicking, the entries are typed again until they stay.
+        WaitFor(Function()
+                    Dim typed As Boolean
+                    UI(f, Sub()
+                              typed = CStr(f.optConnectionType.Value) = connectionType AndAlso f.txtPort.Text = CStr(port) AndAlso f.txtPassword.Text = pw
+                              f.optConnectionType.Value = connectionType
+                              If user IsNot Nothing Then f.txtUsername.Text = user
+                              f.txtIP.Text = "127.0.0.1"
+                              f.txtPort.Text = CStr(port)
+                              f.txtPassword.Text = pw
+                              ' As leaving each field would: the values go into the bound server row, so a
+                              ' later refresh of the bindings cannot put the row's old values back.
+                              f.ValidateChildren()
+                          End Sub)
+                    Thread.Sleep(200)
+                    Return typed
+                End Function, 10, "the login entries")
         f.BeginInvoke(New MethodInvoker(Sub() f.btnLogin.PerformClick()))
         Return f
+    End Function
+
+    ''' <summary>
+    ''' Starts the stand-in game server with the players and a client, passes the server's port in
+    ''' (host.SetData("port")) and runs the steps.
+    ''' </summary>
+    Public Shared Sub WithStandIn(ByVal players As String(), ByVal trusted As Boolean, ByVal ParamArray steps As CrossAppDomainDelegate())
+        Using server As New BF2Server.StandInServer(0, Password, trusted, players)
+            server.Start()
+            Using host As New ClientHost
+                host.SetData("port", server.Port)
+                For Each s In steps
+                    host.Run(s)
+                Next
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>A connection of its own to the stand-in, to set up and read its state.</summary>
+    Public Shared Function StandIn() As LorlaLio.BF2.Server.RCON.Command
+        Dim cmd As New LorlaLio.BF2.Server.RCON.Command
+        Assert.True(cmd.Connect("127.0.0.1", CInt(AppDomain.CurrentDomain.GetData("port")), Password, 10000))
+        Return cmd
+    End Function
+
+    ''' <summary>A console line sent to the stand-in; its reply.</summary>
+    Public Shared Function Exec(ByVal line As String) As String
+        Dim cmd = StandIn()
+        Try
+            Return cmd.ExecCommand(line).TrimEnd(ControlChars.Lf)
+        Finally
+            cmd.Disconnect()
+        End Try
     End Function
 End Class

@@ -124,6 +124,7 @@ Public Class cls_Config
 
         Catch ex As Exception
             cls_Globals.Log("ERROR in 2142CC.cls_Config.GetProfileNames - " & ex.Message, LogType.App_Errors)
+            Return New String() {}
         End Try
     End Function
 

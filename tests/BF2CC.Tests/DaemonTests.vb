@@ -120,9 +120,10 @@ Public Class DaemonTests
 
     ''' <summary>The number of entries of a type in the client's daemon log grid.</summary>
     Private Shared Function Logged(ByVal type As Integer) As Integer
-        Dim n As Integer
-        UI(Main, Sub() n = clsProfiles.dsLogs.Logs.Rows.Cast(Of DataRow).Count(Function(r) CInt(r("LogTypeID")) = type))
-        Return n
+        ' Under the lock that the client's log poller merges in.
+        SyncLock cls_Globals._ctlLog.grdLog
+            Return clsProfiles.dsLogs.Logs.Select("LogTypeID = " & type).Length
+        End SyncLock
     End Function
 
     Private Shared Sub StopStartRestart()

@@ -118,6 +118,18 @@ Public Class ctlLog
     Private Delegate Sub dSendScrollBartoBottom()
 
     ''' <summary>
+    ''' Runs Log or ChatLog on the UI thread, so that the UI thread never waits for their lock
+    ''' while its holder waits for the UI thread. False when that fails.
+    ''' </summary>
+    Private Function OnUIThread(ByVal d As [Delegate], ByVal args As Object()) As Boolean
+        Try
+            Return CBool(Forms.Form1.Invoke(d, args))
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
     ''' Returns False when nothing was written: no main log control, the banner line, a line
     ''' consumed by EvaluateDisconnect, a type filtered out, or a failure while writing. The lock is
     ''' on the type, so Log and ChatLog calls from every instance run one at a time.
@@ -128,15 +140,7 @@ Public Class ctlLog
             Return False
         End If
 
-        ' The lock below is held across Form1.Invoke: a call from another thread runs on the UI
-        ' thread, so that the UI thread never waits for the lock while its holder waits for it.
-        If Forms.Form1.InvokeRequired Then
-            Try
-                Return CBool(Forms.Form1.Invoke(New dLog(AddressOf Log), New Object() {str, LogType}))
-            Catch ex As Exception
-                Return False
-            End Try
-        End If
+        If Forms.Form1.InvokeRequired Then Return OnUIThread(New dLog(AddressOf Log), New Object() {str, LogType})
 
         ' Drops the daemon's banner line so it never reaches the log.
         If str.IndexOf("*** Server Powered By 2142cc Daemon - www.daemon-site.example ***") > -1 Then
@@ -267,15 +271,7 @@ Public Class ctlLog
             Return False
         End If
 
-        ' The lock below is held across Form1.Invoke: a call from another thread runs on the UI
-        ' thread, so that the UI thread never waits for the lock while its holder waits for it.
-        If Forms.Form1.InvokeRequired Then
-            Try
-                Return CBool(Forms.Form1.Invoke(New dChatLog(AddressOf ChatLog), New Object() {str, LogType, IsServerChatHistory, ShowTimeStamp}))
-            Catch ex As Exception
-                Return False
-            End Try
-        End If
+        If Forms.Form1.InvokeRequired Then Return OnUIThread(New dChatLog(AddressOf ChatLog), New Object() {str, LogType, IsServerChatHistory, ShowTimeStamp})
 
         If str.IndexOf("*** Server Powered By 2142cc Daemon - www.daemon-site.example ***") > -1 Then
             Return False

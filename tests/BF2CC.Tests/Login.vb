@@ -54,16 +54,21 @@ Public Class Login
                 End Function, 10, "the Daemon mode in the status bar")
     End Sub
 
-    ''' <summary>
-    ''' Accepts the EULA, fills the login window and clicks Login without waiting for the outcome
-    ''' (a refused login shows a message box, so the click is posted).
-    ''' </summary>
-    Public Shared Function Submit(ByVal port As Integer, ByVal pw As String, Optional ByVal connectionType As String = "BF2 R-Con ONLY", Optional ByVal user As String = Nothing) As frmLogin
+    ''' <summary>Ticks the agreement in the EULA window and clicks Continue.</summary>
+    Public Shared Sub AcceptEula()
         Dim eula = WaitForForm(Of frmEULA)()
         UI(eula, Sub()
                      eula.UltraCheckEditor.Checked = True
                      eula.btnOK.PerformClick()
                  End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Accepts the EULA, fills the login window and clicks Login without waiting for the outcome
+    ''' (a refused login shows a message box, so the click is posted).
+    ''' </summary>
+    Public Shared Function Submit(ByVal port As Integer, ByVal pw As String, Optional ByVal connectionType As String = "BF2 R-Con ONLY", Optional ByVal user As String = Nothing) As frmLogin
+        AcceptEula()
         Dim f = WaitForForm(Of frmLogin)()
         WaitFor(Function() f.txtIP.Text <> "", 10, "the seeded server entry")
         ' The window may still be loading its last server into the bound fields: as a user who

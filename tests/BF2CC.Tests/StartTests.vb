@@ -45,11 +45,7 @@ Public Class StartTests
     End Sub
 
     Private Shared Sub AcceptEulaAndCheckLogin()
-        Dim f = WaitForForm(Of frmEULA)()
-        UI(f, Sub()
-                  f.UltraCheckEditor.Checked = True
-                  f.btnOK.PerformClick()
-              End Sub)
+        Tests.Login.AcceptEula()
         Dim login = WaitForForm(Of frmLogin)()
         Assert.True(cls_Globals.Forms.Form1.Visible)
         WaitFor(Function() login.txtIP.Text = "127.0.0.1", 10, "the server's address")
@@ -68,11 +64,7 @@ Public Class StartTests
     End Sub
 
     Private Shared Sub AddServerWithEmptyName()
-        Dim eula = WaitForForm(Of frmEULA)()
-        UI(eula, Sub()
-                     eula.UltraCheckEditor.Checked = True
-                     eula.btnOK.PerformClick()
-                 End Sub)
+        Tests.Login.AcceptEula()
         Dim login = WaitForForm(Of frmLogin)()
         login.BeginInvoke(New MethodInvoker(Sub() login.btnAddServer.PerformClick()))
         AnswerInputBox("Add a new Server", "")

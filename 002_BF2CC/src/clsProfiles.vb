@@ -223,6 +223,11 @@ Public Class clsProfiles
                 dt = dsMaps.RunningMaps.Copy
                 MasterProfile.Tables.Add(dt)
             End If
+            ' The grid shows display names; the profile, and the server it is applied to, take
+            ' file names.
+            For Each r As DataRow In MasterProfile.Tables("RunningMaps").Rows
+                r("MapName") = ConvertMapNameToFilename(r("MapName"))
+            Next
         Catch ex As Exception
             Log("ERROR in 2142CC.clsProfiles.MergeRunningMapsIntoMaster - " & ex.Message, LogType.App_Errors)
         End Try

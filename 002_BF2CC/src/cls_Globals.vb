@@ -205,8 +205,9 @@ Partial Public Class cls_Globals
             cfg.UserDisconnected = UserDisconnected
             StopRefreshingThreads()
             cfg.T.LogKeepRunning = False
-            If cfg.IsConnected AndAlso cfg.ConnectionType = ConnectionType.Daemon Then
+            If cfg.IsConnected Then
                 Try
+                    ' Over R-Con this closes the link to the game server.
                     Comm.LogoutRemote()
                 Catch ex As Exception
                 End Try
@@ -2011,6 +2012,8 @@ Partial Public Class cls_Globals
                 dtMapList.AcceptChanges()
 
                 Forms.frmMapList.ctlMapList.grdMaps.EndUpdate()
+                ' The imported list is an edit, applied from the map list screen.
+                ctlMapList.grdMapsInEditMode()
 
                 'Enable Save and Discard Button on Maplist Dashboard
                 _ctlDashboard.SetButtonState(True)

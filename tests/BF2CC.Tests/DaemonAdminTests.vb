@@ -394,7 +394,10 @@ Public Class DaemonAdminTests
         SaveProfile()
         Dim saved = SavedProfile("RunningMaps").Select("", "[Order]")
         Assert.Equal({"camp_gibraltar|gpm_cq", "suez_canal|gpm_cq", "sidi_power_plant|gpm_cq"},
-                     saved.Select(Function(r) CStr(r("MapName")).ToLower.Replace(" ", "_") & "|" & CStr(r("GameMode"))).ToArray)
+                     saved.Select(Function(r) CStr(r("MapName")) & "|" & CStr(r("GameMode"))).ToArray)
+        ' Applied, the profile gives the game server file names.
+        Comm.Profile.LoadProfile(Comm.Token, "default", False)
+        Assert.Equal({"camp_gibraltar", "suez_canal", "sidi_power_plant"}, Comm.Map.GetMapList(Comm.Token).RunningMaps.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("MapName"))).ToArray)
 
         ' Without a game mode nothing can be added.
         UI(f, Sub() maps.cboGPM.Value = Nothing)

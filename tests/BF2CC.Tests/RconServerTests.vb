@@ -1,5 +1,6 @@
 Imports BF2CC
 Imports BF2Server
+Imports System.Net.NetworkInformation
 Imports Infragistics.Win.UltraWinGrid
 Imports Infragistics.Win.UltraWinToolbars
 Imports LorlaLio.BF2.Server.RCON
@@ -339,6 +340,24 @@ Public Class RconServerTests
         Assert.Equal("1500", Login.Exec("exec sv.timeLimit"))
         WaitFor(Function() LogText.Contains("Successfully Updated Server Settings!"), 10, "the log line")
 
+        ' A line break in the welcome message reaches the server as "|", and shows again as a break.
+        UI(f, Sub()
+                  f.ActiveControl = c.txtWelcomeMessage
+                  c.txtWelcomeMessage.Text = "line one|line two"
+                  f.ActiveControl = c.txtServerName
+              End Sub)
+        Click(f.btnApplyChanges)
+        WaitFor(Function() Login.Exec("exec sv.welcomeMessage") = "line one|line two", 10, "the welcome message on the server")
+        UI(f, Sub() f.Close())
+        ClickTool(Main.Toolbar_Screens, "Settings")
+        f = WaitForForm(Of frmServerSettings)()
+        c = f.ctlServerSettings
+        WaitFor(Function()
+                    Dim text As String = Nothing
+                    UI(f, Sub() text = c.txtWelcomeMessage.Text)
+                    Return text = "line one" & ControlChars.NewLine & "line two"
+                End Function, 20, "the welcome message in two lines")
+
         ' An eighth line of the welcome message is refused.
         UI(f, Sub()
                   c.txtWelcomeMessage.Text = "1|2|3|4|5|6|7"
@@ -391,7 +410,7 @@ Public Class RconServerTests
         Dim dir As String = Path.Combine(Path.GetTempPath(), "contests" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(dir)
         Dim maps As String = Path.Combine(dir, "maplist.con"), settings As String = Path.Combine(dir, "serversettings.con")
-        File.WriteAllText(maps, "mapList.append fall_of_berlin gpm_ti 64" & vbCrLf & "mapList.append minsk gpm_cq 16" & vbCrLf)
+        File.WriteAllText(maps, "mapList.append fall_of_berlin gpm_ti 64" & vbCrLf & "mapList.append minsk gpm_cq 16" & vbCrLf & "mapList.append suez_canal gpm_cq 32" & vbCrLf)
         File.WriteAllText(settings, "sv.serverName ""Imported Server""" & vbCrLf & "sv.timeLimit 900" & vbCrLf)
 
         ' A cancelled dialog imports nothing.
@@ -407,8 +426,11 @@ Public Class RconServerTests
         WaitFor(Function()
                     Dim names As String = Nothing
                     UI(m, Sub() names = String.Join(",", m.ctlMapList.grdMaps.Rows.Cast(Of UltraGridRow).Select(Function(r) r.Cells("MapName").Text & " " & r.Cells("GameMode").Text & " " & r.Cells("MaxPlayers").Text)))
-                    Return names = "Fall Of Berlin gpm_ti 64,Minsk gpm_cq 16"
+                    Return names = "Fall Of Berlin gpm_ti 64,Minsk gpm_cq 16,Suez Canal gpm_cq 32"
                 End Function, 20, "the imported map list")
+        ' Applied whole, in file order.
+        Click(m.ctlMapList.btnMapsApplyChanges)
+        WaitFor(Function() Login.Exec("exec maplist.list") = "0: ""fall_of_berlin"" gpm_ti 64" & vbLf & "1: ""minsk"" gpm_cq 16" & vbLf & "2: ""suez_canal"" gpm_cq 32", 10, "the imported map list on the server")
 
         ' Settings go into the settings screen, not yet to the server.
         ClickTool(Main.toolbar_Main, "Import .con File")
@@ -421,6 +443,22 @@ Public Class RconServerTests
                 End Function, 20, "the imported settings")
         Assert.Equal("BF2142 Stand-in Server", Login.Exec("exec sv.serverName"))
         Directory.Delete(dir, True)
+    End Sub
+
+    ' ---------------------------------------------------------------- A4 disconnect
+
+    <Fact>
+    Public Sub DisconnectClosesTheLinkToTheServer()
+        Login.WithStandIn(Players, False, AddressOf Login.ToStandIn, AddressOf Disconnect)
+    End Sub
+
+    Private Shared Sub Disconnect()
+        Dim port = CInt(AppDomain.CurrentDomain.GetData("port"))
+        Dim links = Function() IPGlobalProperties.GetIPGlobalProperties().GetActiveTcpConnections().Count(Function(t) t.LocalEndPoint.Port = port AndAlso t.State = TcpState.Established)
+        Assert.Equal(1, links())
+        ClickTool(Main.Toolbar_Screens, "Servers")
+        WaitForForm(Of frmLogin)()
+        WaitFor(Function() links() = 0, 10, "the link to the server closed")
     End Sub
 
     ' ---------------------------------------------------------------- D7 stop the server

@@ -1,6 +1,7 @@
 using System;
 using System.Data;
 using System.IO;
+using System.Linq;
 using LorlaLio.BF2.Server.RCON;
 using LorlaLio.BF2.Server.Util;
 using Xunit;
@@ -45,6 +46,7 @@ namespace LorlaLio.BF2.Server.Tests {
 			Assert.Equal(false, ds.Tables["ServerInfo"].Rows[0]["PunkbusterEnabled"]);
 			DataTable running = ds.Tables["RunningMaps"];
 			Assert.Equal(2, running.Rows.Count);
+			Assert.Equal(new object[] { 0, 1 }, running.Rows.Cast<DataRow>().Select(r => r["Order"]));
 			Assert.Equal("camp_gibraltar", running.Rows[0]["MapName"]);
 			Assert.Equal(64, running.Rows[0]["MaxPlayers"]);
 			Assert.Equal("gpm_ti", running.Rows[1]["GameMode"]);

@@ -202,8 +202,15 @@ namespace LorlaLio.BF2.Server.RCON {
 			for (int i = 0; i < vars.GetLength(0); i++) {
 				DataColumn c = row.Table.Columns[vars[i, 0]];
 				if (c != null && !row.IsNull(c))
-					Exec(vars[i, 1] + " " + Format(row[c]));
+					Exec(vars[i, 1] + " " + Format(ServerValue(vars[i, 0], row[c])));
 			}
+		}
+
+		/// <summary>The server's form of a setting: TimeLimit in seconds, welcome-message breaks as "|".</summary>
+		private static object ServerValue(string column, object value) {
+			if (column == "TimeLimit")
+				return Convert.ToInt32(value) * 60;
+			return column == "WelcomeMessage" ? Welcome(value) : value;
 		}
 
 		/// <summary>
@@ -275,7 +282,12 @@ namespace LorlaLio.BF2.Server.RCON {
 		}
 
 		public void SetWelcomeMessage(string message) {
-			Exec("sv.welcomeMessage " + Format(message));
+			Exec("sv.welcomeMessage " + Format(Welcome(message)));
+		}
+
+		/// <summary>The game marks a line break in the welcome message with "|".</summary>
+		private static string Welcome(object message) {
+			return Convert.ToString(message).Replace("\r\n", "|").Replace("\n", "|");
 		}
 
 		public string GetWelcomeMessage() {
@@ -356,8 +368,6 @@ namespace LorlaLio.BF2.Server.RCON {
 		public void SetGameInfo(dsdGameInfo dsGameInfo) {
 			DataRow row = dsGameInfo.GameInfo[0];
 			WriteVars(row, GameVars);
-			if (!row.IsNull("TimeLimit"))
-				Exec("sv.timeLimit " + Convert.ToInt32(row["TimeLimit"]) * 60);
 			if (!row.IsNull("ShowTKPunishAnnouncements"))
 				SetParam("mm_tk_punish", "announcePunishments", row["ShowTKPunishAnnouncements"]);
 		}

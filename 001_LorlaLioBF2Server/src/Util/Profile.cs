@@ -523,9 +523,6 @@ namespace LorlaLio.BF2.Server.Util{
                             // mode. Lines with fewer than three parts are skipped.
                             string[] Parts = Data.TrimEnd().Split(' ');
                             if (Parts.Length >= 3) {
-                                // rowid is incremented before the add, so a line whose size fails
-                                // to parse still consumes an id and leaves a gap.
-                                rowid++;
                                 if (Parts.Length < 4) {
                                     int numPlayers;
                                     // With no size given, it is derived from MaxPlayers, rounded
@@ -542,6 +539,8 @@ namespace LorlaLio.BF2.Server.Util{
 
                                 } else
                                     runningMaps.AddRunningMapsRow(rowid, rowid, Parts[1], Parts[2], Convert.ToInt32(Parts[3]));
+                                // Numbered from 0, in file order, as the client's map list is.
+                                rowid++;
                             }
                         } catch {
 

@@ -280,10 +280,13 @@ namespace BF2Server {
 					return string.Concat(_maps.Select((m, i) => i + ": \"" + m.Name + "\" " + m.Mode + (m.Size > 0 ? " " + m.Size : "") + "\n"));
 				case "maplist.clear":
 					_maps.Clear();
+					_currentIndex = -1;
+					_nextIndex = 0;
 					return "";
 				case "maplist.append":
-					if (a.Count < 2) return "Invalid arguments\n";
-					_maps.Add(new Map { Name = a[0].ToLower(), Mode = a[1].ToLower(), Size = a.Count > 2 ? int.Parse(a[2], Inv) : 0 });
+					int appendSize = 0;
+					if (a.Count < 2 || (a.Count > 2 && !int.TryParse(a[2], NumberStyles.Integer, Inv, out appendSize))) return "Invalid arguments\n";
+					_maps.Add(new Map { Name = a[0].ToLower(), Mode = a[1].ToLower(), Size = appendSize });
 					return "";
 				case "maplist.remove":
 					int r;
@@ -313,8 +316,8 @@ namespace BF2Server {
 					RunLevel(_nextIndex);
 					return "";
 				case "admin.changemap":
-					if (a.Count < 2) return "Invalid arguments\n";
-					int size = a.Count > 2 ? int.Parse(a[2], Inv) : 0;
+					int size = 0;
+					if (a.Count < 2 || (a.Count > 2 && !int.TryParse(a[2], NumberStyles.Integer, Inv, out size))) return "Invalid arguments\n";
 					int found = _maps.FindIndex(m => m.Name == a[0].ToLower() && m.Mode == a[1].ToLower() && (size <= 0 || m.Size == size));
 					if (found >= 0) {
 						RunLevel(found);
@@ -442,6 +445,8 @@ namespace BF2Server {
 					session.ChatCursor = _chat.Count;
 					return lines;
 				case "serverchatbuffer":
+					// The whole buffer read, the session's client buffer starts after it.
+					session.ChatCursor = _chat.Count;
 					return string.Concat(_chat.Select(c => c.Value + "\n"));
 				case "chatfiles":
 					return string.Concat(_chat.Select(c => ChatFile(c.Key)).Distinct().Select(f => f + "\n"));

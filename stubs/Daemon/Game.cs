@@ -43,12 +43,15 @@ namespace Daemon {
 
 		/// <summary>
 		/// The server's running list, and as available maps the levels installed beside the game
-		/// server: maps.xml in the daemon's folder (AvailMapList rows, as in the client's Maps.xml).
+		/// server: maps.xml in the daemon's folder (AvailMapList rows, as in the client's Maps.xml),
+		/// else the client's Maps.xml that ships beside the stand-in.
 		/// </summary>
 		public dsdMapInfo GetMapList(string Token) {
 			State.User(Token);
 			dsdMapInfo ds = _m.GetMapList(Token);
 			string file = System.IO.Path.Combine(LorlaLio.BF2.Server.Util.Path.RootPath, "maps.xml");
+			if (!System.IO.File.Exists(file))
+				file = System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Maps.xml");
 			if (System.IO.File.Exists(file)) {
 				dsdMapInfo installed = new dsdMapInfo();
 				installed.ReadXml(file);

@@ -7,7 +7,8 @@
 //   mono Daemon.exe [-port 4712] [-rcon-host 127.0.0.1] [-rcon-port 4711] [-rcon-password admin]
 //                   [-profiles Profiles] [-admin admin] [-password admin] [-version 200]
 // -profiles is the profile folder (Util.Path.RootPath; log and chat files go to its "logs"
-// folder; a maps.xml there lists the maps installed on the game server); -admin/-password seed the one account, in group Administrators; -version is the
+// folder; a maps.xml there lists the maps installed on the game server, else the client's
+// Maps.xml shipped beside Daemon.exe does); -admin/-password seed the one account, in group Administrators; -version is the
 // daemon's version, the only client version it accepts. It runs until killed.
 using System;
 using System.Collections;

@@ -787,7 +787,8 @@ namespace Infragistics.Win.UltraWinGrid
         public CellsCollection Cells { get { return cells ?? (cells = new CellsCollection(this)); } }
 
         /// <summary>Position in the grid's rows (hidden rows included).</summary>
-        public int Index { get { Owner.EnsureRows(); return IndexInternal; } }
+        /// <summary>The position in the grid's rows; -1 once the row has left them.</summary>
+        public int Index { get { return Owner.RowList.IndexOf(this); } }
         internal int IndexInternal { get; set; }
 
         public bool Hidden
@@ -1186,6 +1187,8 @@ namespace Infragistics.Win.UltraWinGrid
             dgv.DoubleClick += (s, e) => OnDoubleClick(e);
             dgv.MouseEnter += (s, e) => OnMouseEnter(e);
             dgv.MouseLeave += (s, e) => OnMouseLeave(e);
+            // Rows are committed on row change or when the grid loses focus (OnRowChangeOrLostFocus).
+            dgv.Leave += (s, e) => UpdateData();
             dgv.KeyDown += OnViewKeyDown;
             dgv.KeyUp += (s, e) => OnKeyUp(e);
             dgv.KeyPress += (s, e) => OnKeyPress(e);
@@ -1394,10 +1397,12 @@ namespace Infragistics.Win.UltraWinGrid
                 c.HeaderText = col.Header.Caption;
                 c.Tag = col;
                 c.Visible = !col.Hidden;
-                c.Width = Math.Max(5, col.Width);
+                // A band in row layout sizes its cells from the row-layout column info.
+                int width = band.UseRowLayout && col.RowLayoutColumnInfo.PreferredCellSize.Width > 0 ? col.RowLayoutColumnInfo.PreferredCellSize.Width : col.Width;
+                c.Width = Math.Max(5, width);
                 c.SortMode = DataGridViewColumnSortMode.Programmatic;
                 c.ReadOnly = rowSelect && !col.IsDropDown;
-                if (fit == AutoFitStyle.ResizeAllColumns) { c.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill; c.FillWeight = Math.Max(1, col.Width); }
+                if (fit == AutoFitStyle.ResizeAllColumns) { c.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill; c.FillWeight = Math.Max(1, width); }
                 dgv.Columns.Add(c);
                 if (c.Visible) last = c;
             }

@@ -304,7 +304,16 @@ Public Class DaemonAdminTests
                   Assert.True(f.tabOptions.Tabs("In Game Admin").Visible)
                   f.tabOptions.SelectedTab = f.tabOptions.Tabs("In Game Admin")
                   Assert.Equal({"!ts"}, Rows(f.grdAliases).Select(Function(r) CStr(r.Cells("Alias").Value)).ToArray)
-                  f.dsIGA.Aliases.AddAliasesRow("!r", "Read the rules at example.org")
+                  ' Typed into the grid's new row, then Save takes the focus.
+                  Dim dgv = f.grdAliases.Controls.OfType(Of DataGridView).First
+                  f.ActiveControl = dgv
+                  f.grdAliases.Controls.OfType(Of Button).First.PerformClick()
+                  dgv.BeginEdit(True)
+                  dgv.EditingControl.Text = "!r"
+                  dgv.CurrentCell = dgv.CurrentRow.Cells("Message")
+                  dgv.BeginEdit(True)
+                  dgv.EditingControl.Text = "Read the rules at example.org"
+                  f.ActiveControl = f.btnSave
               End Sub)
         f.BeginInvoke(New MethodInvoker(Sub() f.btnSave.PerformClick()))
         WaitFor(Function() Not f.Visible, 30, "the options to close")

@@ -47,6 +47,8 @@ Public Class DaemonTests
                  End Sub)
         ' B9: the connected admins, ourselves.
         WaitFor(Function() Panel("Admins") = "Admins: 1", 10, "Admins: 1")
+        ' The action buttons, Pause and Auto Balance among them, are all set.
+        Assert.DoesNotContain("SetActionButton", LogText)
     End Sub
 
     <Fact>

@@ -122,6 +122,8 @@ Public Class RconPlayerTests
         Assert.Equal(1, Teams(f)("Sgt_Rock"))
         Assert.Equal(2, Teams(f)("Lt_Kim"))
         Assert.Equal(2, cls_Globals._dtPlayers.Rows.Count)
+        ' The names can be read: the band's row layout gives the Name column its width.
+        UI(f, Sub() Assert.InRange(f.grdPlayers.Controls.OfType(Of DataGridView).First.Columns("Name").Width, 100, 1000))
 
         ' Closed, it opens again from the Screens toolbar.
         Dim main = cls_Globals.Forms.Form1

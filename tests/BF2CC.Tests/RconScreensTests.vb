@@ -298,8 +298,8 @@ Public Class RconScreensTests
     End Function
 
     Private Shared Sub Chat()
-        Call New Local.Game(Login.StandIn().Connection).Say("", "Hello before")
         Login.ToStandIn()
+        Call New Local.Game(Login.StandIn().Connection).Say("", "Hello before")
         ClickTool(cls_Globals.Forms.Form1.Toolbar_Screens, "Chat")
         Dim f = WaitForForm(Of frmChat)()
         ' The history is marked as the server's buffer.

@@ -230,10 +230,21 @@ Public Class RconServerTests
         WaitFor(Function() ShownText("The Selected Map is already Running."), 10, "the question")
         Thread.Sleep(500)
         Assert.Equal("50", Login.Exec("exec gameLogic.getTickets 1"))
+        Dim minsk As UltraGridRow = Nothing
+        UI(Main, Sub() minsk = grid.Rows(2))
         MapMenu(grid, 2, "ChangeMap")
         WaitFor(Function() Login.Exec("exec maplist.currentMap") = "2", 10, "Minsk running")
         WaitFor(Function() LogText.Contains("Changed map to: Minsk"), 10, "the log line")
         Assert.DoesNotContain("TIMEOUT", LogText)
+
+        ' The pane refreshes its rows for the new map; a right-click at the same place acts on the new row.
+        WaitFor(Function()
+                    Dim row As UltraGridRow = Nothing
+                    UI(Main, Sub() row = grid.Rows(2))
+                    Return row IsNot minsk
+                End Function, 30, "the map control refreshed")
+        MapMenu(grid, 2, "NextMap")
+        WaitFor(Function() Login.Exec("exec admin.nextLevel") = "2", 10, "Minsk next")
     End Sub
 
     <Fact>

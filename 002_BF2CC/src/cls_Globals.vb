@@ -18,6 +18,7 @@ Partial Public Class cls_Globals
     Public Delegate Sub dWaitForBF2ServerToStart()
     Private Delegate Sub dScrollLogToBottom()
     Public Delegate Function dSetErrors(ByVal i As Integer) As Object
+    Private Delegate Function dSetStatusText(ByVal txt As String, ByVal bClearStatusText As Boolean, ByVal Delay As Short) As Object
     Private Delegate Sub dDoServerRefresh(ByVal dt As DataTable)
     Public Shared _ClientVersion As String = "200"      '2.0.0
 
@@ -233,9 +234,9 @@ Partial Public Class cls_Globals
     ''' is then not written.
     ''' </summary>
     Public Shared Function EvaluateDisconnect(ByVal str As String) As Boolean
-        If cfg.ConnectionType <> ConnectionType.Daemon OrElse Not cfg.IsConnected Then Return False
-        If str.IndexOf("session is not valid") = -1 Then Return False
-        DisconnectFromServer(False, "Your session with the 2142cc Daemon has ended.")
+        If cfg.ConnectionType <> ConnectionType.Daemon OrElse str.IndexOf("session is not valid") = -1 Then Return False
+        ' Every thread still calling the daemon fails alike; the first line ends the session.
+        If cfg.IsConnected Then DisconnectFromServer(False, "Your session with the 2142cc Daemon has ended.")
         Return True
     End Function
 
@@ -660,6 +661,12 @@ Partial Public Class cls_Globals
     Public Shared Function SetStatusText(ByVal txt As String, Optional ByVal bClearStatusText As Boolean = False, Optional ByVal Delay As Short = 0) As Object
         Dim strPrevius As String, t1 As Thread
         Try
+            ' The status bar is the UI thread's: a worker (a countdown, the clearing thread) hands
+            ' the text over and goes on.
+            If Forms.Form1.InvokeRequired Then
+                Forms.Form1.BeginInvoke(New dSetStatusText(AddressOf SetStatusText), txt, bClearStatusText, Delay)
+                Return Nothing
+            End If
             strPrevius = Forms.Form1.StatusBar.Panels("Status").Text.Trim
             strPrevius = Replace(strPrevius, "Status:", "").Trim
 
@@ -691,6 +698,10 @@ Partial Public Class cls_Globals
     End Function
     Public Shared Function SetErrors(ByVal i As Integer) As Object
         Try
+            If Forms.Form1.InvokeRequired Then
+                Forms.Form1.BeginInvoke(New dSetErrors(AddressOf SetErrors), i)
+                Return Nothing
+            End If
             ' Only 0 resets the stored count; any other value is only displayed.
             If i = 0 Then _intErrors = 0
             Forms.Form1.StatusBar.Panels("Errors").Text = "Errors: " & CStr(i)

@@ -65,10 +65,15 @@ Public Class ClientHost
         Catch ex As Exception
         End Try
         _thread.Join(10000)
-        Try
-            AppDomain.Unload(_domain)
-        Catch ex As Exception
-        End Try
+        Dim unload As New Thread(Sub()
+                                     Try
+                                         AppDomain.Unload(_domain)
+                                     Catch ex As Exception
+                                     End Try
+                                 End Sub)
+        unload.IsBackground = True
+        unload.Start()
+        If Not unload.Join(60000) Then Throw New TimeoutException("Timed out waiting for the client's domain to unload")
     End Sub
 End Class
 
@@ -153,9 +158,15 @@ Public Module Driver
         End SyncLock
     End Function
 
-    ''' <summary>Runs an action on the thread that owns the control, and waits for it.</summary>
+    ''' <summary>Runs an action on the thread that owns the control, and waits for it (a minute at most).</summary>
     Public Sub UI(ByVal owner As Control, ByVal action As MethodInvoker)
-        owner.Invoke(action)
+        Dim r = owner.BeginInvoke(action)
+        If Not r.AsyncWaitHandle.WaitOne(60000) Then
+            SyncLock Shown
+                Throw New TimeoutException("Timed out waiting for the UI thread to run a step" & vbCrLf & "Boxes: " & String.Join(" | ", Shown))
+            End SyncLock
+        End If
+        owner.EndInvoke(r)
     End Sub
 
     Public Function ShownText(ByVal part As String) As Boolean

@@ -160,6 +160,10 @@ Public Module Driver
 
     ''' <summary>Runs an action on the thread that owns the control, and waits for it (a minute at most).</summary>
     Public Sub UI(ByVal owner As Control, ByVal action As MethodInvoker)
+        If Not owner.InvokeRequired Then
+            action()
+            Return
+        End If
         Dim r = owner.BeginInvoke(action)
         If Not r.AsyncWaitHandle.WaitOne(60000) Then
             SyncLock Shown

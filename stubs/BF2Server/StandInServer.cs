@@ -223,6 +223,12 @@ namespace BF2Server {
 
 		static string Unquote(string s) { return s.Trim().Trim('"'); }
 
+		/// <summary>Map, game mode and an optional size (0 when none is given); false on a bad size.</summary>
+		static bool MapArgs(List<string> a, out int size) {
+			size = 0;
+			return a.Count >= 2 && (a.Count == 2 || int.TryParse(a[2], NumberStyles.Integer, Inv, out size));
+		}
+
 		/// <summary>Splits on spaces, keeping "quoted text" as one argument.</summary>
 		static List<string> Args(string s) {
 			List<string> args = new List<string>();
@@ -284,8 +290,8 @@ namespace BF2Server {
 					_nextIndex = 0;
 					return "";
 				case "maplist.append":
-					int appendSize = 0;
-					if (a.Count < 2 || (a.Count > 2 && !int.TryParse(a[2], NumberStyles.Integer, Inv, out appendSize))) return "Invalid arguments\n";
+					int appendSize;
+					if (!MapArgs(a, out appendSize)) return "Invalid arguments\n";
 					_maps.Add(new Map { Name = a[0].ToLower(), Mode = a[1].ToLower(), Size = appendSize });
 					return "";
 				case "maplist.remove":
@@ -316,8 +322,8 @@ namespace BF2Server {
 					RunLevel(_nextIndex);
 					return "";
 				case "admin.changemap":
-					int size = 0;
-					if (a.Count < 2 || (a.Count > 2 && !int.TryParse(a[2], NumberStyles.Integer, Inv, out size))) return "Invalid arguments\n";
+					int size;
+					if (!MapArgs(a, out size)) return "Invalid arguments\n";
 					int found = _maps.FindIndex(m => m.Name == a[0].ToLower() && m.Mode == a[1].ToLower() && (size <= 0 || m.Size == size));
 					if (found >= 0) {
 						RunLevel(found);

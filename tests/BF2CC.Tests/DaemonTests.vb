@@ -57,8 +57,13 @@ Public Class DaemonTests
     End Sub
 
     Private Shared Sub WrongPassword()
-        Dim f = Login.Submit(CInt(AppDomain.CurrentDomain.GetData("daemonPort")), "wrong", "BF2CCDaemon", DaemonHost.User)
-        WaitFor(Function() ShownText("Unable to make a 2142cc Daemon Connection - Username or password invalid."), 30, "the refusal")
+        Refused("wrong", "Unable to make a 2142cc Daemon Connection - Username or password invalid.")
+    End Sub
+
+    ''' <summary>Logs in with the password and sees the message; the login window stays, unconnected.</summary>
+    Private Shared Sub Refused(ByVal pw As String, ByVal message As String)
+        Dim f = Login.Submit(CInt(AppDomain.CurrentDomain.GetData("daemonPort")), pw, "BF2CCDaemon", DaemonHost.User)
+        WaitFor(Function() ShownText(message), 30, "the refusal")
         Thread.Sleep(500)
         Assert.False(cls_Globals.cfg.IsConnected)
         Assert.True(f.Visible)
@@ -71,12 +76,7 @@ Public Class DaemonTests
     End Sub
 
     Private Shared Sub OldClient()
-        Dim f = Login.Submit(CInt(AppDomain.CurrentDomain.GetData("daemonPort")), DaemonHost.Password, "BF2CCDaemon", DaemonHost.User)
-        WaitFor(Function() ShownText("ERROR! Login Refused!" & vbCrLf & "You are using an Old version of the 2142cc Client."), 30, "the refusal")
-        Thread.Sleep(500)
-        Assert.False(cls_Globals.cfg.IsConnected)
-        Assert.True(f.Visible)
-        Assert.Equal("", Comm.Token)
+        Refused(DaemonHost.Password, "ERROR! Login Refused!" & vbCrLf & "You are using an Old version of the 2142cc Client.")
     End Sub
 
     ''' <summary>

@@ -216,10 +216,15 @@ Public Class clsProfiles
                 dt = Forms.frmMapList.ctlMapList.grdMaps.DataSource
                 dt.AcceptChanges()
                 MasterProfile.Tables.Add(dt.Copy)
+                ' dsMaps takes the saved list too, for saves made after the form is closed.
+                If dt IsNot dsMaps.RunningMaps Then
+                    dsMaps.RunningMaps.Clear()
+                    dsMaps.Merge(dt)
+                End If
             Else
                 'if there is no table, just copy from dsMaps.
                 dsMaps.AcceptChanges()
-                ' Used when the map list form is closed. dsMaps then holds the last loaded list.
+                ' Used when the map list form is closed. dsMaps then holds the last loaded or saved list.
                 dt = dsMaps.RunningMaps.Copy
                 MasterProfile.Tables.Add(dt)
             End If

@@ -42,13 +42,14 @@ namespace Daemon {
 		public MapSvc(Connection con) { _m = new L.Map(con); }
 
 		/// <summary>
-		/// The server's running list, and as available maps the levels installed beside the game
-		/// server: maps.xml in the daemon's folder (AvailMapList rows, as in the client's Maps.xml),
-		/// else the client's Maps.xml that ships beside the stand-in.
+		/// The server's running list while it runs, and as available maps the levels installed
+		/// beside the game server, whether or not it runs: maps.xml in the daemon's folder
+		/// (AvailMapList rows, as in the client's Maps.xml), else the client's Maps.xml that ships
+		/// beside the stand-in.
 		/// </summary>
 		public dsdMapInfo GetMapList(string Token) {
 			State.User(Token);
-			dsdMapInfo ds = _m.GetMapList(Token);
+			dsdMapInfo ds = State.Running ? _m.GetMapList(Token) : new dsdMapInfo();
 			string file = System.IO.Path.Combine(LorlaLio.BF2.Server.Util.Path.RootPath, "maps.xml");
 			if (!System.IO.File.Exists(file))
 				file = System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Maps.xml");

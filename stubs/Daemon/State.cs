@@ -348,9 +348,9 @@ namespace Daemon {
 		}
 
 		/// <summary>
-		/// Logs type 0, then opens the RCON link and applies the startup profile in the
-		/// background; the status stays Starting (-1) until then. Type 1 if the server cannot be
-		/// reached.
+		/// Logs type 0, then opens the RCON link, applies the startup profile and runs its first
+		/// map in the background; the status stays Starting (-1) until then. Type 1 if the server
+		/// cannot be reached.
 		/// </summary>
 		public static void StartServer(string user) {
 			lock (Sync) {
@@ -366,7 +366,9 @@ namespace Daemon {
 					return;
 				}
 				try {
-					string diff = LorlaLio.BF2.Server.Util.Profile.LoadProfile(StartupProfile, new Command(Con));
+					Command cmd = new Command(Con);
+					string diff = LorlaLio.BF2.Server.Util.Profile.LoadProfile(StartupProfile, cmd);
+					cmd.ChangeMap(0); // a started server loads the first map of its list
 					AddLog(-1, "Profile '" + StartupProfile + "' applied. " + diff, user);
 				} catch (Exception e) {
 					AddLog(-1, "Profile '" + StartupProfile + "' not applied: " + e.Message, user);

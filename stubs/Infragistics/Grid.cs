@@ -786,7 +786,6 @@ namespace Infragistics.Win.UltraWinGrid
 
         public CellsCollection Cells { get { return cells ?? (cells = new CellsCollection(this)); } }
 
-        /// <summary>Position in the grid's rows (hidden rows included).</summary>
         /// <summary>The position in the grid's rows; -1 once the row has left them.</summary>
         public int Index { get { return Owner.RowList.IndexOf(this); } }
         internal int IndexInternal { get; set; }
@@ -1701,7 +1700,7 @@ namespace Infragistics.Win.UltraWinGrid
         {
             OnKeyDown(e);
             if (e.Handled || e.KeyCode != Keys.Delete || dgv.IsCurrentCellInEditMode) return;
-            if (DisplayLayout.Override.AllowDelete == DefaultableBoolean.True && SelectedList.Count > 0)
+            if (DisplayLayout.Override.AllowDelete != DefaultableBoolean.False && SelectedList.Count > 0)
             {
                 DeleteSelectedRows(true);
                 e.Handled = true;

@@ -296,17 +296,32 @@ Public Class DaemonAdminTests
         Dim iga = Service(Of IIGA)("IGA")
         Dim start As New dsdIGA
         start.Aliases.AddAliasesRow("!ts", "Our voice server: ts.example.org")
+        start.Aliases.AddAliasesRow("!old", "Gone")
         iga.SaveIGA(start)
         Login.ToDaemon()
         ClickTool(cls_Globals.Forms.Form1, "General Options")
         Dim f = WaitForForm(Of frmOptions)()
+        Dim dgv = f.grdAliases.Controls.OfType(Of DataGridView).First
         UI(f, Sub()
                   Assert.True(f.tabOptions.Tabs("In Game Admin").Visible)
                   f.tabOptions.SelectedTab = f.tabOptions.Tabs("In Game Admin")
-                  Assert.Equal({"!ts"}, Rows(f.grdAliases).Select(Function(r) CStr(r.Cells("Alias").Value)).ToArray)
-                  ' Typed into the grid's new row, then Save takes the focus.
-                  Dim dgv = f.grdAliases.Controls.OfType(Of DataGridView).First
+                  Assert.Equal({"!ts", "!old"}, Rows(f.grdAliases).Select(Function(r) CStr(r.Cells("Alias").Value)).ToArray)
                   f.ActiveControl = dgv
+              End Sub)
+        ' A click on the row selector of "!old", then the Delete key, deletes it once the grid's
+        ' prompt is answered Yes.
+        Answers("row(s) for deletion") = DialogResult.Yes
+        Dim raise = Sub(name As String, e As EventArgs) GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dgv, {e})
+        UI(f, Sub()
+                  Dim selector = dgv.GetCellDisplayRectangle(-1, 1, False)
+                  Dim click As New MouseEventArgs(MouseButtons.Left, 1, selector.X + selector.Width \ 2, selector.Y + selector.Height \ 2, 0)
+                  raise("OnMouseDown", click)
+                  raise("OnMouseUp", click)
+              End Sub)
+        f.BeginInvoke(New MethodInvoker(Sub() raise("OnKeyDown", New KeyEventArgs(Keys.Delete))))
+        WaitFor(Function() Rows(f.grdAliases).Count = 1, 30, "the alias deleted")
+        UI(f, Sub()
+                  ' Typed into the grid's new row, then Save takes the focus.
                   f.grdAliases.Controls.OfType(Of Button).First.PerformClick()
                   dgv.BeginEdit(True)
                   dgv.EditingControl.Text = "!r"
@@ -401,9 +416,9 @@ Public Class DaemonAdminTests
                   maps.btnMapsRemove.PerformClick()
               End Sub)
         SaveProfile()
-        Dim saved = SavedProfile("RunningMaps").Select("", "[Order]")
-        Assert.Equal({"camp_gibraltar|gpm_cq", "suez_canal|gpm_cq", "sidi_power_plant|gpm_cq"},
-                     saved.Select(Function(r) CStr(r("MapName")) & "|" & CStr(r("GameMode"))).ToArray)
+        Dim edited = {"camp_gibraltar|gpm_cq", "suez_canal|gpm_cq", "sidi_power_plant|gpm_cq"}
+        Dim saved = Function() SavedProfile("RunningMaps").Select("", "[Order]").Select(Function(r) CStr(r("MapName")) & "|" & CStr(r("GameMode"))).ToArray
+        Assert.Equal(edited, saved())
         ' Applied, the profile gives the game server file names.
         Comm.Profile.LoadProfile(Comm.Token, "default", False)
         Assert.Equal({"camp_gibraltar", "suez_canal", "sidi_power_plant"}, Comm.Map.GetMapList(Comm.Token).RunningMaps.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("MapName"))).ToArray)
@@ -412,6 +427,34 @@ Public Class DaemonAdminTests
         UI(f, Sub() maps.cboGPM.Value = Nothing)
         f.BeginInvoke(New MethodInvoker(Sub() maps.btnMapsAdd.PerformClick()))
         Shows("You MUST select a Game Mode (GPM) prior to adding Maps!")
+
+        ' Saved again with the form closed, the profile keeps the edited list.
+        UI(f, Sub() f.Close())
+        WaitFor(Function() cls_Globals.Forms.frmMapList Is Nothing, 10, "the map list closed")
+        UI(cls_Globals._ctlDashboard, Sub() cls_Globals._ctlDashboard.txtGamespyPort.Text = "29901")
+        SaveProfile()
+        Assert.Equal(edited, saved())
+
+        ' With the server stopped the screen edits the profile's list from the installed maps, and
+        ' a start runs the first map of the saved list.
+        Answers("Are you sure you want to STOP the BF2 Server?") = DialogResult.Yes
+        ClickTool(cls_Globals.Forms.Form1, "Stop BF2 Server")
+        WaitFor(Function() Not cls_Globals.svr.IsRunning, 30, "the server stopped")
+        ClickTool(cls_Globals.Forms.Form1, "Maplist")
+        f = WaitForForm(Of frmMapList)()
+        maps = f.ctlMapList
+        WaitFor(Function() Rows(maps.grdMaps).Count = 3 AndAlso Rows(maps.grdMapsAll).Any(Function(r) Not r.Hidden), 30, "the profile's and the installed maps")
+        UI(f, Sub()
+                  Rows(maps.grdMaps).First(Function(r) CStr(r.Cells("MapName").Value) = "Camp Gibraltar").Selected = True
+                  maps.btnMapsRemove.PerformClick()
+                  Rows(maps.grdMapsAll).First(Function(r) CStr(r.Cells("MapName").Value) = "Camp Gibraltar").Selected = True
+                  maps.btnMapsAdd.PerformClick()
+              End Sub)
+        SaveProfile()
+        ClickTool(cls_Globals.Forms.Form1, "Launch BF2 Server")
+        WaitFor(Function() Comm.Server.GetLastGameStatus(Comm.Token) = CInt(cls_Globals.GameStatus.Playing), 30, "the server started")
+        Assert.Equal({"suez_canal", "sidi_power_plant", "camp_gibraltar"}, Comm.Map.GetMapList(Comm.Token).RunningMaps.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("MapName"))).ToArray)
+        Assert.Equal(0, Comm.Map.GetCurrentMap(Comm.Token))
     End Sub
 
     <Fact>
@@ -693,8 +736,14 @@ Public Class DaemonAdminTests
 
     ''' <summary>Clicks File > Save Changes to Profile and waits for the saved message.</summary>
     Private Shared Sub SaveProfile()
+        Dim saves = Function()
+                        SyncLock Shown
+                            Return Shown.Where(Function(t) t.Contains("Profile: 'default' Successfully Saved.")).Count
+                        End SyncLock
+                    End Function
+        Dim before = saves()
         ClickTool(cls_Globals.Forms.Form1, "Save Changes to Profile")
-        Shows("Profile: 'default' Successfully Saved.")
+        WaitFor(Function() saves() > before, 30, "the profile saved")
     End Sub
 
     ''' <summary>A table of the profile "default" as the daemon holds it.</summary>

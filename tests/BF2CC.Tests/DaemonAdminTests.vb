@@ -401,19 +401,15 @@ Public Class DaemonAdminTests
     Private Shared Sub EditMapList()
         InstallMaps()
         Login.ToDaemon()
-        ClickTool(cls_Globals.Forms.Form1, "Maplist")
-        Dim f = WaitForForm(Of frmMapList)()
+        Dim f = OpenMapList()
         Dim maps = f.ctlMapList
-        WaitFor(Function() Rows(maps.grdMaps).Count = 3 AndAlso Rows(maps.grdMapsAll).Any(Function(r) Not r.Hidden), 30, "the running and available maps")
         UI(f, Sub()
                   Assert.False(maps.btnMapsApplyChanges.Visible)
                   Assert.Equal("gpm_cq", maps.cboGPM.Value)
                   ' Only the installed maps of the mod and game mode are offered.
                   Assert.Equal({"Camp Gibraltar", "Sidi Power Plant"}, Rows(maps.grdMapsAll).Where(Function(r) Not r.Hidden).Select(Function(r) CStr(r.Cells("MapName").Value)).ToArray)
-                  Rows(maps.grdMapsAll).First(Function(r) CStr(r.Cells("MapName").Value) = "Sidi Power Plant").Selected = True
-                  maps.btnMapsAdd.PerformClick()
-                  Rows(maps.grdMaps).First(Function(r) CStr(r.Cells("MapName").Value) = "Minsk").Selected = True
-                  maps.btnMapsRemove.PerformClick()
+                  PickMap(maps.grdMapsAll, "Sidi Power Plant", maps.btnMapsAdd)
+                  PickMap(maps.grdMaps, "Minsk", maps.btnMapsRemove)
               End Sub)
         SaveProfile()
         Dim edited = {"camp_gibraltar|gpm_cq", "suez_canal|gpm_cq", "sidi_power_plant|gpm_cq"}
@@ -421,7 +417,7 @@ Public Class DaemonAdminTests
         Assert.Equal(edited, saved())
         ' Applied, the profile gives the game server file names.
         Comm.Profile.LoadProfile(Comm.Token, "default", False)
-        Assert.Equal({"camp_gibraltar", "suez_canal", "sidi_power_plant"}, Comm.Map.GetMapList(Comm.Token).RunningMaps.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("MapName"))).ToArray)
+        Assert.Equal({"camp_gibraltar", "suez_canal", "sidi_power_plant"}, ServerMaps())
 
         ' Without a game mode nothing can be added.
         UI(f, Sub() maps.cboGPM.Value = Nothing)
@@ -440,20 +436,16 @@ Public Class DaemonAdminTests
         Answers("Are you sure you want to STOP the BF2 Server?") = DialogResult.Yes
         ClickTool(cls_Globals.Forms.Form1, "Stop BF2 Server")
         WaitFor(Function() Not cls_Globals.svr.IsRunning, 30, "the server stopped")
-        ClickTool(cls_Globals.Forms.Form1, "Maplist")
-        f = WaitForForm(Of frmMapList)()
+        f = OpenMapList()
         maps = f.ctlMapList
-        WaitFor(Function() Rows(maps.grdMaps).Count = 3 AndAlso Rows(maps.grdMapsAll).Any(Function(r) Not r.Hidden), 30, "the profile's and the installed maps")
         UI(f, Sub()
-                  Rows(maps.grdMaps).First(Function(r) CStr(r.Cells("MapName").Value) = "Camp Gibraltar").Selected = True
-                  maps.btnMapsRemove.PerformClick()
-                  Rows(maps.grdMapsAll).First(Function(r) CStr(r.Cells("MapName").Value) = "Camp Gibraltar").Selected = True
-                  maps.btnMapsAdd.PerformClick()
+                  PickMap(maps.grdMaps, "Camp Gibraltar", maps.btnMapsRemove)
+                  PickMap(maps.grdMapsAll, "Camp Gibraltar", maps.btnMapsAdd)
               End Sub)
         SaveProfile()
         ClickTool(cls_Globals.Forms.Form1, "Launch BF2 Server")
         WaitFor(Function() Comm.Server.GetLastGameStatus(Comm.Token) = CInt(cls_Globals.GameStatus.Playing), 30, "the server started")
-        Assert.Equal({"suez_canal", "sidi_power_plant", "camp_gibraltar"}, Comm.Map.GetMapList(Comm.Token).RunningMaps.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("MapName"))).ToArray)
+        Assert.Equal({"suez_canal", "sidi_power_plant", "camp_gibraltar"}, ServerMaps())
         Assert.Equal(0, Comm.Map.GetCurrentMap(Comm.Token))
     End Sub
 
@@ -732,6 +724,25 @@ Public Class DaemonAdminTests
         Dim list As List(Of UltraGridRow) = Nothing
         UI(grid, Sub() list = grid.Rows.Cast(Of UltraGridRow).ToList)
         Return list
+    End Function
+
+    ''' <summary>Opens Screens > Maplist and waits for its three maps and the installed maps offered.</summary>
+    Private Shared Function OpenMapList() As frmMapList
+        ClickTool(cls_Globals.Forms.Form1, "Maplist")
+        Dim f = WaitForForm(Of frmMapList)()
+        WaitFor(Function() Rows(f.ctlMapList.grdMaps).Count = 3 AndAlso Rows(f.ctlMapList.grdMapsAll).Any(Function(r) Not r.Hidden), 30, "the map list and the installed maps")
+        Return f
+    End Function
+
+    ''' <summary>Selects the map shown under that name and clicks the button; on the UI thread.</summary>
+    Private Shared Sub PickMap(ByVal grid As UltraGrid, ByVal name As String, ByVal button As Infragistics.Win.Misc.UltraButton)
+        Rows(grid).First(Function(r) CStr(r.Cells("MapName").Value) = name).Selected = True
+        button.PerformClick()
+    End Sub
+
+    ''' <summary>The game server's map list, by file name.</summary>
+    Private Shared Function ServerMaps() As String()
+        Return Comm.Map.GetMapList(Comm.Token).RunningMaps.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("MapName"))).ToArray
     End Function
 
     ''' <summary>Clicks File > Save Changes to Profile and waits for the saved message.</summary>

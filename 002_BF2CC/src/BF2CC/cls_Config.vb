@@ -35,6 +35,7 @@ Public Class cls_Config
 
     'Class Instances
     Private _Globals As cls_Globals
+    Private _ReloadingDefaultConfig As Boolean
 
 #End Region
 
@@ -104,13 +105,14 @@ Public Class cls_Config
             Dim names(dirs.GetUpperBound(0)) As String
             Dim x As Short = 0
             For Each dir As String In dirs
+                If Not File.Exists(dir & "\Profile.con") Then Continue For
                 Dim fr As StreamReader = New StreamReader(dir & "\Profile.con")
                 Dim line As String
                 Do
                     line = fr.ReadLine
                     If line IsNot Nothing AndAlso line.StartsWith("LocalProfile.setGamespyNick") Then
-                        Dim s() As String = line.Split
-                        names(x) = s(1).Replace(Chr(34), "") : x += 1
+                        Dim s() As String = line.Split(CType(Nothing, Char()), 2)
+                        names(x) = s(1).Trim.Replace(Chr(34), "") : x += 1
                         Exit Do
                     End If
 
@@ -120,6 +122,7 @@ Public Class cls_Config
                 fr = Nothing
             Next
 
+            ReDim Preserve names(x - 1)
             Return names
 
         Catch ex As Exception
@@ -155,9 +158,10 @@ Public Class cls_Config
                 If File.Exists(ConfigFile) Then
                     File.Delete(ConfigFile)
                 End If
-                Dim infile As StreamReader = New StreamReader(cfgFileStream)
-                Dim str As String = infile.ReadToEnd()
-                cls_Globals.SaveTextToFile(str, ConfigFile, "")
+                Using infile As StreamReader = New StreamReader(cfgFileStream)
+                    Dim str As String = infile.ReadToEnd()
+                    cls_Globals.SaveTextToFile(str, ConfigFile, "")
+                End Using
             End If
         Catch ex As Exception
             cls_Globals.Log("ERROR in 2142CC.cls_Config.CreateDefaultConfigFile - " & ex.Message, LogType.App_Errors)
@@ -165,6 +169,8 @@ Public Class cls_Config
     End Function
 
     Private Sub ErrorLoadingConfig()
+        If _ReloadingDefaultConfig Then Return
+        _ReloadingDefaultConfig = True
         Try
             MessageBox.Show("ERROR Reading BF2CC_Config.xml File." & vbCrLf & "2142cc will generate a default BF2CC_Config.xml file.", cls_Globals.AppName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
@@ -174,6 +180,7 @@ Public Class cls_Config
             LoadOptions(Application.StartupPath & "\BF2CC_Config.xml")
         Catch Ex As Exception
         End Try
+        _ReloadingDefaultConfig = False
     End Sub
     Public Sub LoadOptions(ByVal xmlFile As String)
         Try
@@ -197,49 +204,49 @@ Public Class cls_Config
         Dim str As String
 
         Try
-            cls_Globals.cfg.ConnectToLastServer = GetCfgSetting("Auto-Connect_On_Start")
+            cls_Globals.cfg.ConnectToLastServer = GetRequiredCfgSetting("Auto-Connect_On_Start")
         Catch Ex As Exception
             cls_Globals.Log("ERROR in 2142CC.cls_Config.LoadOptions - Unable to get 'Auto-Connect_On_Start'" & Ex.Message, LogType.App_Errors)
             cls_Globals.cfg.ConnectToLastServer = False
         End Try
 
         Try
-            cls_Globals.cfg.Refresh_Players = GetCfgSetting("PlayerRefreshRate")
+            cls_Globals.cfg.Refresh_Players = GetRequiredCfgSetting("PlayerRefreshRate")
         Catch Ex As Exception
             cls_Globals.Log("ERROR in 2142CC.cls_Config.LoadOptions (Unable to get 'Player Refresh Rate' - Setting to 10 Seconds) - " & Ex.Message, LogType.App_Errors)
             cls_Globals.cfg.Refresh_Players = 10
         End Try
 
         Try
-            cls_Globals.cfg.Refresh_Server = GetCfgSetting("ServerRefreshRate")
+            cls_Globals.cfg.Refresh_Server = GetRequiredCfgSetting("ServerRefreshRate")
         Catch Ex As Exception
             cls_Globals.Log("ERROR in 2142CC.cls_Config.LoadOptions (Unable to get 'Server Refresh Rate' - Setting to 4 Seconds) - " & Ex.Message, LogType.App_Errors)
             cls_Globals.cfg.Refresh_Server = 4
         End Try
 
         Try
-            cls_Globals.cfg.PromptBF2DedServerStop = GetCfgSetting("PromptBF2Stop")
+            cls_Globals.cfg.PromptBF2DedServerStop = GetRequiredCfgSetting("PromptBF2Stop")
         Catch Ex As Exception
             cls_Globals.Log("ERROR in 2142CC.cls_Config.LoadOptions (Unable to get 'Promt on Stop Server' Setting to True) - " & Ex.Message, LogType.App_Errors)
             cls_Globals.cfg.PromptBF2DedServerStop = True
         End Try
 
         Try
-            cls_Globals.cfg.PromptEndGame = GetCfgSetting("PromptEndGame")
+            cls_Globals.cfg.PromptEndGame = GetRequiredCfgSetting("PromptEndGame")
         Catch Ex As Exception
             cls_Globals.Log("ERROR in 2142CC.cls_Config.LoadOptions (Unable to get 'Prompt on End Game') - " & Ex.Message, LogType.App_Errors)
             cls_Globals.cfg.PromptEndGame = True
         End Try
 
         Try
-            cls_Globals.cfg.KickDelay = CShort(GetCfgSetting("KickDelay"))
+            cls_Globals.cfg.KickDelay = CShort(GetRequiredCfgSetting("KickDelay"))
         Catch Ex As Exception
             cls_Globals.Log("ERROR in 2142CC.cls_Config.LoadOptions (Unable to get 'Kick Delay' Setting to 10 Seconds) - " & Ex.Message, LogType.App_Errors)
             cls_Globals.cfg.KickDelay = 10
         End Try
 
         Try
-            cls_Globals.cfg.ConnectToLastServer = GetCfgSetting("Auto-Connect_On_Start")
+            cls_Globals.cfg.ConnectToLastServer = GetRequiredCfgSetting("Auto-Connect_On_Start")
         Catch Ex As Exception
             cls_Globals.Log("ERROR in 2142CC.cls_Config.LoadOptions (Unable to get 'Auto-Connect to Last Server') - " & Ex.Message, LogType.App_Errors)
         End Try
@@ -359,6 +366,12 @@ Public Class cls_Config
         End Try
     End Function
 
+    Private Function GetRequiredCfgSetting(ByVal SettingElement As String) As String
+        Dim value As String = GetCfgSetting(SettingElement)
+        If value = "-999" Then Throw New Exception("Setting '" & SettingElement & "' not found")
+        Return value
+    End Function
+
     'Add CFG setting settings
     Public Function AddSetting(ByVal SettingElement As String, ByVal Value As String) As Boolean
         Try
@@ -474,7 +487,7 @@ Public Class cls_Config
 				att.InnerText = col.Index.ToString
 				node.Attributes.Append(att)
 				att = _ConfigFile.CreateAttribute("DisplayIndex")
-				att.InnerText = col.Index.ToString
+				att.InnerText = col.Header.VisiblePosition.ToString
 				node.Attributes.Append(att)
 				att = _ConfigFile.CreateAttribute("Visible")
 				att.InnerText = (Not col.Hidden).ToString

@@ -37,6 +37,7 @@ Public Class Comm
 
 	Private Shared _token As String = ""
 	Private Shared _scriptRev As String = "6.1"
+	Private Shared _tickThread As Thread = Nothing
 
 	Public Shared ReadOnly Property Process() As IProcess
 		Get
@@ -204,12 +205,15 @@ Public Class Comm
 			Dim firstCheck() As String = cmd.Check()
 			cls_Globals.cfg.ScriptRevision = firstCheck(0)
 
-			' The revisions are compared as strings. A script revision above the client's means
-			' the client is older; one below means the server scripts are older.
-			If (_scriptRev > firstCheck(0)) Then
+			' The revisions are compared as version numbers, or as text when either is not one. A script
+			' revision above the client's means the client is older; one below means the server scripts are older.
+			Dim clientRev As Version = Nothing, serverRev As Version = Nothing
+			Dim order As Integer = String.CompareOrdinal(_scriptRev, firstCheck(0))
+			If Version.TryParse(_scriptRev, clientRev) AndAlso Version.TryParse(firstCheck(0), serverRev) Then order = clientRev.CompareTo(serverRev)
+			If (order > 0) Then
 				errorStr = "ScriptsError_Scripts"
 				Throw New ApplicationException()
-			ElseIf (_scriptRev < firstCheck(0)) Then
+			ElseIf (order < 0) Then
 				errorStr = "ScriptsError_Client"
 				Throw New ApplicationException()
 			End If
@@ -266,8 +270,6 @@ Public Class Comm
 
 
 
-			GetChalHash()
-
 			' GetChalHash swallows its errors, so an empty hash is the only sign the challenge
 			' failed.
 			If _lastChalHash = "" Then
@@ -296,6 +298,7 @@ Public Class Comm
 			'' tick requestor to keep session alive
 			Dim t As New Thread(AddressOf TickSession)
 			t.IsBackground = True
+			_tickThread = t
 			t.Start()
 		Catch rex As RemotingException
 			' Failures are reported to the user here and turned into False, so the login steps do
@@ -448,7 +451,7 @@ Public Class Comm
 			' Sleeps before each tick, so the first keep-alive goes out 15 seconds after login.
 			System.Threading.Thread.Sleep(15000)
 
-			If _token = "" Or _session Is Nothing Then
+			If _token = "" Or _session Is Nothing Or Thread.CurrentThread IsNot _tickThread Then
 				Exit Do
 			End If
 

@@ -1637,8 +1637,8 @@ Partial Public Class cls_Globals
         End Try
     End Sub
     ''' <summary>
-    ''' Each call creates a new thread and overwrites _tLoggingThread. Any previous thread keeps
-    ''' running.
+    ''' Each call creates a new thread and overwrites _tLoggingThread. Any previous thread ends
+    ''' when it next wakes.
     ''' </summary>
     Public Shared Sub StartLoggingRefresh()
         Try
@@ -1679,6 +1679,7 @@ Partial Public Class cls_Globals
 
             Do While True
                 System.Threading.Thread.Sleep(2650)
+                If cls_Threads._tLoggingThread IsNot Thread.CurrentThread Then Exit Do
 
                 If cfg.T.LogKeepRunning Then
                     SyncLock _ctlLog.grdLog

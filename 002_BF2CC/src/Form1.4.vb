@@ -308,11 +308,13 @@ Partial Public Class Form1
     '================================================================================
     Private Sub SaveBanlistToFile(ByVal s As String, ByVal path As String)
         Try
-            Dim fs As New StreamWriter(path)
-            fs.Write(s)
-            fs.Close()
+            Using fs As New StreamWriter(path)
+                fs.Write(s)
+                fs.Close()
+            End Using
         Catch ex As Exception
             cls_Globals.Log("ERROR in 2142CC.Form1.SaveBanlistToFile - " & ex.Message, LogType.App_Errors)
+            Throw
         End Try
     End Sub
 

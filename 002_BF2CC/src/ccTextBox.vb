@@ -29,7 +29,7 @@ Public Class ccTextBox
             Return _bAllowNegativeNumbers
         End Get
         Set(ByVal Value)
-            _bAllowNegativeNumbers = False
+            _bAllowNegativeNumbers = Value
         End Set
     End Property
     ''' <summary>

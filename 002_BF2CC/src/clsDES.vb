@@ -27,6 +27,7 @@ Public Class clsDES
             c = 0
             Try
                 mKey = Value
+                ReDim myKey(Math.Max(7, Value.Length - 1))
                 myEncoding.GetBytes(Value, c, Value.Length, myKey, c)
             Catch e As Exception
                 Throw New ApplicationException("Key Conversion Error.")
@@ -77,8 +78,11 @@ Public Class clsDES
         Dim objReader As StreamReader
         Try
             objReader = New StreamReader(FullPath)
-            strContents = objReader.ReadToEnd()
-            objReader.Close()
+            Try
+                strContents = objReader.ReadToEnd()
+            Finally
+                objReader.Close()
+            End Try
             Return strContents
         Catch Ex As Exception
             Throw New ApplicationException("Read Input File Error.")
@@ -90,8 +94,11 @@ Public Class clsDES
         Dim objReader As StreamWriter
         Try
             objReader = New StreamWriter(FullPath)
-            objReader.Write(strData)
-            objReader.Close()
+            Try
+                objReader.Write(strData)
+            Finally
+                objReader.Close()
+            End Try
             bAns = True
         Catch Ex As Exception
             Throw New ApplicationException("Write Ouput File Error.")

@@ -37,6 +37,7 @@ Public Class clsProfiles
     Public Shared dsLogs As New dsdLog
     Private Shared _MasterProfileList As String()
     Private Shared _BindingControls As Boolean
+    Friend Shared _SaveSucceeded As Boolean
 
     Public Shared Sub Initialize()
         Try
@@ -358,6 +359,7 @@ Public Class clsProfiles
                 End If
             Catch ex As Exception
                 Log("ERROR in 2142CC.clsProfiles.GetMasterProfile - Unable to Merge RunningMaps " & ex.Message, LogType.App_Errors)
+                If Not (Forms.frmMapList Is Nothing) Then Forms.frmMapList.ctlMapList.AllowCboModValueChangedEvent = True
             End Try
 
 
@@ -410,7 +412,7 @@ Public Class clsProfiles
         If Not VerifyAtLeast1MapExists("apply") Then Exit Sub
 
         'make sure mod is set (in case of no profile load)
-        If IsDBNull(dsGameInfo.GameInfo.Rows(0).Item("Mod")) Or dsGameInfo.GameInfo.Rows(0).Item("Mod") = "" Then
+        If IsDBNull(dsGameInfo.GameInfo.Rows(0).Item("Mod")) OrElse dsGameInfo.GameInfo.Rows(0).Item("Mod") = "" Then
             ' Gives a profile with no mod the default "bf2142" before anything is saved or
             ' compared.
             dsGameInfo.GameInfo.Rows(0).Item("Mod") = "bf2142"
@@ -423,7 +425,7 @@ Public Class clsProfiles
         'If the ProfileHasChanged flag is true we want to save changes.
         If HasRole(Roles.LoadProfiles) Or HasRole(Roles.ManageProfiles) Then
             ' Users with only LoadProfiles have their edits thrown away by a reload.
-            ' ManageProfiles users must save first, and any answer but Yes cancels the apply.
+            ' ManageProfiles users must save first; any answer but Yes, or a failed save, cancels the apply.
             If cfg.ProfileHasChanged = True Then
                 Dim str As String
 
@@ -453,6 +455,11 @@ Public Class clsProfiles
                     End If
 
                     SaveProfileToDaemon()
+                    If Not _SaveSucceeded Then
+                        _ctlDashboard.btnApply.Enabled = True
+
+                        Exit Sub
+                    End If
                 End If
             End If
         End If
@@ -575,6 +582,7 @@ Public Class clsProfiles
     ''' </summary>
     Public Shared Sub SaveProfileToDaemon()
         '****** always combine with map in gui
+        _SaveSucceeded = False
         If Not VerifyAtLeast1MapExists("save") Then Exit Sub
 
         Try
@@ -639,6 +647,7 @@ Public Class clsProfiles
 
             'Always Save Profiles to the DaemonService
             Comm.Profile.SaveProfile(Comm.Token, CurrentProfileName, MasterProfile, True)
+            _SaveSucceeded = True
 
             'reset flags (ProfileHasChanged and RequireFileRewrite)
             _ctlDashboard.SetButtonState()

@@ -477,6 +477,11 @@ Partial Public Class cls_Globals
                     Case DialogResult.Yes
                         'Save to current profile
                         clsProfiles.SaveProfileToDaemon()    'Overwrite old profile
+                        If Not clsProfiles._SaveSucceeded Then
+                            SetActionButton("Launch BF2 Server", True, True)
+                            _ctlDashboard.btnStart.Enabled = True
+                            Exit Sub
+                        End If
 
                         'Restart or start the Service/Server
                         If svr.IsRunning Then

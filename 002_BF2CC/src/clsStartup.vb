@@ -83,8 +83,9 @@ Public Class clsStartup
         ' Start our application...
         Try
             Application.Run(fMain)
-        Catch ex As Exception
-            Console.Write("test")
+        Catch ex As Exception When Not TypeOf ex Is Threading.ThreadAbortException
+            MessageBox.Show(ex.ToString(), _
+                            cls_Globals.AppName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class

@@ -25,11 +25,11 @@ Public Class cls_GUI
 			bounds = Screen.GetWorkingArea(cls_Globals.Forms.Form1)
 			sz = cls_Globals.Forms.Form1.Size
 
-			' Centers on the working area's size. Example: a 1920x1040 area and a 1000x700 form
-			' give a location of (460, 170).
+			' Centers within the working area, which need not start at (0, 0). Example: a 1920x1040
+			' area at (0, 40) and a 1000x700 form give a location of (460, 210).
 			.Location = New System.Drawing.Point( _
-				bounds.Width / 2 - sz.Width / 2, _
-				 bounds.Height / 2 - sz.Height / 2)
+				bounds.X + bounds.Width / 2 - sz.Width / 2, _
+				 bounds.Y + bounds.Height / 2 - sz.Height / 2)
 
 			' If the form was maximized when it was last closed, make sure that it will open the same way
 			If Convert.ToBoolean(_Config.GetCfgSetting("Form/IsMaximized")) = True Then
@@ -237,16 +237,16 @@ Public Class cls_GUI
 							Forms.frmPlayers.ToolBar.Tools.Add(menuArray(i))
 						End If
 
-						tloc.Tools.InsertTool(CType(i, Integer), menuArray(i).SharedProps.Caption)
+						tloc.Tools.InsertTool(ItemCount - 1, menuArray(i).SharedProps.Caption)
 						' All three menus share the same tool by key, so only this instance Tag
 						' tells warn, kick and ban apart.
-						tloc.Tools(i).InstanceProps.Tag = "warn"
+						tloc.Tools(ItemCount - 1).InstanceProps.Tag = "warn"
 						' Kick
-						kick.Tools.InsertTool(CType(i, Integer), menuArray(i).SharedProps.Caption)
-						kick.Tools(i).InstanceProps.Tag = "kick"
+						kick.Tools.InsertTool(ItemCount - 1, menuArray(i).SharedProps.Caption)
+						kick.Tools(ItemCount - 1).InstanceProps.Tag = "kick"
 						' Ban
-						ban.Tools.InsertTool(CType(i, Integer), menuArray(i).SharedProps.Caption)
-						ban.Tools(i).InstanceProps.Tag = "ban"
+						ban.Tools.InsertTool(ItemCount - 1, menuArray(i).SharedProps.Caption)
+						ban.Tools(ItemCount - 1).InstanceProps.Tag = "ban"
 					End If
 				Next
 

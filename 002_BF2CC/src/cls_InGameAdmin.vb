@@ -20,13 +20,16 @@ Public Class cls_InGameAdmin
 
 			' An existing file is overwritten.
 			file = New StreamWriter(dirPath & "\test.txt")
-			Dim p As LorlaLio.BF2.Server.Data.dsdPlayerList.PlayerListRow
-			For Each p In _dtPlayers.Rows
-				' WriteLine adds its own line break after the added vbCrLf, so every row is
-				' followed by a blank line.
-				file.WriteLine(p.PlayerID.ToString & vbTab & p.Score.ToString & vbTab & p.Name & vbCrLf)
-			Next
-			file.Close()
+			Try
+				Dim p As LorlaLio.BF2.Server.Data.dsdPlayerList.PlayerListRow
+				For Each p In _dtPlayers.Rows
+					' WriteLine adds its own line break after the added vbCrLf, so every row is
+					' followed by a blank line.
+					file.WriteLine(p.PlayerID.ToString & vbTab & p.Score.ToString & vbTab & p.Name & vbCrLf)
+				Next
+			Finally
+				file.Close()
+			End Try
 
 		Catch ex As Exception
 			Log("ERROR in 2142CC.InGameAdmin.WritePlayerListToFile - " & ex.Message, LogType.App_Errors)
@@ -44,7 +47,11 @@ Public Class cls_InGameAdmin
 			file = New StreamReader(dirPath & "\action.lst")
 			' Only the first line is used. For an empty file ReadLine returns Nothing, and that is
 			' what gets passed on.
-			s = file.ReadLine()
+			Try
+				s = file.ReadLine()
+			Finally
+				file.Close()
+			End Try
 
 			PerformAction(s)
 

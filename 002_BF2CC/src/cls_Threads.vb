@@ -41,7 +41,7 @@ Partial Public Class cls_Threads
     Private Shared _boolControlsAreBoundtoServerSettingsAlready As Boolean
 
     Public Shared Sub GetServerSettings(Optional ByVal ForceRefresh As Boolean = False)
-        If HasRole(Roles.ManageProfiles) AndAlso Not HasRole(Roles.EditBF2GameSettings) Then
+        If Not HasRole(Roles.EditBF2GameSettings) Then
             Log("Unable to open the Settings form. You DO NOT HAVE ACCESS to this feature!", LogType.Admin_Messages)
             Return
         End If

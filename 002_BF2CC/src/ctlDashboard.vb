@@ -83,8 +83,8 @@ Public Class ctlDashboard
                         NewRow.ProfileName = ProfileName
 
                         ' The row is added to the local table before the daemon save. If
-                        ' SaveProfile throws, the row stays in the table and the combo is not
-                        ' moved to it.
+                        ' SaveProfile throws, the row is removed from the table again and the
+                        ' combo is not moved to it.
                         clsProfiles.dsAvailProfiles.ProfileDropDown.Rows.Add(NewRow)
 
                         Try
@@ -96,6 +96,9 @@ Public Class ctlDashboard
                             cboProfiles.Value = ProfileName
                             Done = True
                         Catch ex As Exception
+                            clsProfiles.dsAvailProfiles.ProfileDropDown.Rows.Remove(NewRow)
+                            Log("ERROR in 2142CC.ctlDashboard.btnProfileGameSettingsAdd_Click - " & ex.Message, LogType.App_Errors)
+                            MessageBox.Show("The Profile could not be saved." & vbCrLf & ex.Message, AppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             Done = True
                         End Try
                     Else
@@ -180,16 +183,15 @@ Public Class ctlDashboard
             ' another save.
             btnApply.Enabled = False
             btnSaveChanges.Enabled = False
-            SetButtonState(False)
             clsProfiles.SaveProfileToDaemon()
-            If Forms.frmMapList IsNot Nothing Then
-                ctlMapList.grdMapsInEditMode(True)
-            End If
+            ' SaveProfileToDaemon logs its own errors, and only a successful save clears the changed
+            ' flag and the map list's edit marker, so after a failed one Save stays on.
+            If cfg.ProfileHasChanged Then SetButtonState(True)
         Catch ex As Exception
             Log("ERROR in 2142CC.ctlDashboard.btnSaveChanges_Click - " & ex.Message, LogType.App_Errors)
         Finally
-            ' Apply is enabled again whether or not the save succeeded. Save stays disabled until
-            ' the next edit.
+            ' Apply is enabled again whether or not the save succeeded. After a successful save,
+            ' Save stays disabled until the next edit.
             btnApply.Enabled = True
         End Try
     End Sub

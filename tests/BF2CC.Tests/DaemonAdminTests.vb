@@ -394,6 +394,27 @@ Public Class DaemonAdminTests
     ' ---------------------------------------------------------------- E5/F2/F4 edits saved into the profile
 
     <Fact>
+    Public Sub AFailedSaveKeepsTheChangesToSave()
+        WithDaemon(AddressOf FailedSave)
+    End Sub
+
+    Private Shared Sub FailedSave()
+        InstallMaps()
+        Login.ToDaemon()
+        Dim f = OpenMapList()
+        Dim dash = cls_Globals._ctlDashboard
+        UI(f, Sub() f.ctlMapList.btnMapsClear.PerformClick())
+        ClickTool(cls_Globals.Forms.Form1, "Save Changes to Profile")
+        Shows("You must specify at least 1 Map to save a profile.")
+        Threading.Thread.Sleep(500)
+        UI(dash, Sub()
+                     Assert.True(dash.btnSaveChanges.Enabled, "dashboard Save")
+                     Assert.True(cls_Globals.Forms.Form1.toolbar_Main.Tools("Save Changes to Profile").SharedProps.Enabled, "toolbar Save")
+                     Assert.Contains("Edit Mode", f.ctlMapList.grdMaps.Text)
+                 End Sub)
+    End Sub
+
+    <Fact>
     Public Sub MapListEditsAreSavedIntoTheProfile()
         WithDaemon(AddressOf EditMapList)
     End Sub

@@ -155,7 +155,7 @@ Public Class ctlMapChange
             Comm.Map.SetNextMap(Comm.Token, _MapIndex)
             SetStatusText(msg, True, 3000)
             Log(msg, LogType.Admin_Messages)
-            ShowNextMap()
+            Me.BeginInvoke(New MethodInvoker(AddressOf ShowNextMap))
         Catch ex As Exception
             msg = "Unable to Set Next Map!"
             SetStatusText(msg, True, 3000)

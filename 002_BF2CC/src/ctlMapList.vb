@@ -167,6 +167,7 @@ Public Class ctlMapList
                     End If
 
                     ApplyNewMapList()
+                    grdMapsInEditMode(True)
                     str = "Map List Successfully Updated!"
                     cls_Globals.Log(str, LogType.Admin_Messages)
                     cls_Globals.SetStatusText(str, True, 3000)
@@ -180,8 +181,7 @@ Public Class ctlMapList
             End Try
         Finally
             ' This runs on every exit from the Try, including the empty-list return above and
-            ' after errors logged inside, so the edit flag is always cleared.
-            grdMapsInEditMode(True)
+            ' after errors logged inside, so the cursor is always restored.
             Me.Cursor = Cursors.Default
         End Try
     End Sub
@@ -450,11 +450,12 @@ Public Class ctlMapList
 
         Try
             ' The server list is cleared first and each map is then appended in order; a failed
-            ' clear is only logged and the appends still run.
+            ' clear is logged and rethrown, so no appends run.
             Comm.Map.ClearMaplist(Comm.Token)
             cls_Globals.Log("Cleared Map List", LogType.Debug_Messages)
         Catch ex As Exception
             cls_Globals.Log("ERROR in 2142CC.ctlMapList.ApplyNewMapList - Error Clearing Map List " & ex.Message, LogType.App_Errors)
+            Throw
 
         End Try
 
@@ -474,11 +475,13 @@ Public Class ctlMapList
                     End If
                 Next i
             End With
-            ' The key is dropped again because MaplistAddMaps adds rows whose Order can repeat an
-            ' existing one until ReOrderMapIndexes renumbers them.
-            dt.PrimaryKey = Nothing
         Catch ex As Exception
             cls_Globals.Log("ERROR in 2142CC.ctlMapList.ApplyNewMapList - " & ex.Message, LogType.App_Errors)
+            Throw
+        Finally
+            ' The key is dropped again, also after a failed append, because MaplistAddMaps adds
+            ' rows whose Order can repeat an existing one until ReOrderMapIndexes renumbers them.
+            If dt IsNot Nothing Then dt.PrimaryKey = Nothing
         End Try
 
     End Sub
@@ -489,6 +492,7 @@ Public Class ctlMapList
             cls_Globals.Log("Appending Map: """ & map & """ " & gpm & " " & MaxPlayers.ToString(), LogType.Debug_Messages)
         Catch ex As Exception
             cls_Globals.Log("ERROR in 2142CC.ctlMapList.AppendMap - """ & map & """ " & gpm & ex.Message, LogType.App_Errors)
+            Throw
 
         End Try
     End Sub
@@ -692,8 +696,8 @@ Public Class ctlMapList
         End Try
 
         If cls_Globals.cfg.ConnectionType = ConnectionType.Daemon Then
-            ' Maps in the rotation that no longer appear in the filtered list are dropped, then
-            ' the game mode choices are rebuilt.
+            ' VerifyMapsAreInMod removes nothing (its FoundMap is never set), so the rotation keeps
+            ' maps of other mods and game modes; then the game mode choices are rebuilt.
             VerifyMapsAreInMod()
             UpdateGPM()
         End If

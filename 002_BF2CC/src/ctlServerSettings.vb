@@ -374,7 +374,12 @@ Public Class ctlServerSettings
     Private Sub txtWelcomeMessage_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtWelcomeMessage.TextChanged
         ' Lets "|" be typed as a line break. Setting Text raises TextChanged again; the second
         ' pass finds no "|" and goes no further.
-        Me.txtWelcomeMessage.Text = Me.txtWelcomeMessage.Text.Replace("|", ControlChars.NewLine)
+        If Me.txtWelcomeMessage.Text.IndexOf("|") >= 0 Then
+            Dim caret As Integer = Me.txtWelcomeMessage.SelectionStart
+            Dim shift As Integer = Me.txtWelcomeMessage.Text.Substring(0, caret).Split("|"c).Length - 1
+            Me.txtWelcomeMessage.Text = Me.txtWelcomeMessage.Text.Replace("|", ControlChars.NewLine)
+            Me.txtWelcomeMessage.SelectionStart = caret + shift
+        End If
         SetButtonState(True)
     End Sub
 
@@ -481,7 +486,7 @@ Public Class ctlServerSettings
         SetButtonState(True)
     End Sub
 
-    Private Sub sldRestartMapDelay_ValueChanged(ByVal val As Integer)
+    Private Sub sldRestartMapDelay_ValueChanged(ByVal val As Integer) Handles sldRestartMapDelay.ValueChanged, sldEndOfRoundDelay.ValueChanged
         SetButtonState(True)
     End Sub
 

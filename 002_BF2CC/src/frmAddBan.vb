@@ -43,6 +43,7 @@ Public Class frmAddBan
                 If _ClipboardThread.IsAlive = True Then Exit Sub
             End If
             _ClipboardThread = New Threading.Thread(AddressOf ClipboardChecker)
+            _ClipboardThread.SetApartmentState(Threading.ApartmentState.STA)
             ' As a background thread it does not keep the process alive after the forms close.
             _ClipboardThread.IsBackground = True
             _ClipboardThread.Start()
@@ -65,20 +66,22 @@ Public Class frmAddBan
                 ' new one.
                 If sCdkey = "" Then Exit Sub
 
-                If optBanBy.Value = "CD-Key Hash" Then
-                    If sCdkey.Length = 32 Then
-                        'Verify that it's not the current clipboard text
-                        If sCdkey <> _OrigCBtext Then
-                            txtHash.Text = sCdkey
+                Me.Invoke(New MethodInvoker(Sub()
+                    If optBanBy.Value = "CD-Key Hash" Then
+                        If sCdkey.Length = 32 Then
+                            'Verify that it's not the current clipboard text
+                            If sCdkey <> _OrigCBtext Then
+                                txtHash.Text = sCdkey
+                            End If
+                        End If
+                    Else
+                        If IsIPAddress(sCdkey) = True Then
+                            If sCdkey <> _OrigCBtext Then
+                                Me.IPAddress.IPAddress = sCdkey
+                            End If
                         End If
                     End If
-                Else
-                    If IsIPAddress(sCdkey) = True Then
-                        If sCdkey <> _OrigCBtext Then
-                            Me.IPAddress.IPAddress = sCdkey
-                        End If
-                    End If
-                End If
+                End Sub))
             Loop
 
         Catch ex As Threading.ThreadAbortException
@@ -112,11 +115,12 @@ Public Class frmAddBan
             End If
 
             Dim bantime As String = GetBanTime()
+            If bantime Is Nothing Then Exit Sub
 
 
             ' _OriginalHash identifies the existing ban, and txtHash carries its possibly changed
             ' hash.
-            If Comm.Player.MMEditBan(Comm.Token, Me._OriginalHash, Me.txtHash.Text, Me.txtUsername.Text.Trim,
+            If Comm.Player.MMEditBan(Comm.Token, Me._OriginalHash, Me.txtHash.Text.Trim, Me.txtUsername.Text.Trim,
                                 Me.IPAddress.IPAddress, svrParams.User, Me.txtReason.Text.Trim, _
                                 Me.txtProfileID.Text.Trim, bantime, method) = True Then
 
@@ -157,8 +161,9 @@ Public Class frmAddBan
             End If
 
             Dim bantime As String = GetBanTime()
+            If bantime Is Nothing Then Exit Sub
 
-            If Comm.Player.MMAddBan(Comm.Token, Me.txtHash.Text, Me.txtUsername.Text.Trim, Me.IPAddress.IPAddress, _
+            If Comm.Player.MMAddBan(Comm.Token, Me.txtHash.Text.Trim, Me.txtUsername.Text.Trim, Me.IPAddress.IPAddress, _
                                svrParams.User, Me.txtReason.Text.Trim, Me.txtProfileID.Text.Trim, bantime, method) = True Then
 
                 MessageBox.Show("Ban Successfully Updated." & vbCrLf & vbCrLf & _
@@ -216,7 +221,7 @@ Public Class frmAddBan
     Private Function VerifyHashLength() As Boolean
         Try
 
-            ' The hash is trimmed before the length check, but the untrimmed txtHash.Text is what
+            ' The hash is trimmed before the length check, and the trimmed txtHash.Text is what
             ' gets sent.
             If txtHash.Text.Trim.Length <> 32 Then
                 MessageBox.Show("You must enter a 32 Character CD-Key Hash!", AppName, _
@@ -272,8 +277,8 @@ Public Class frmAddBan
                 duration = (Convert.ToInt32(Me.cboBanTime.Value) * 60).ToString
             Else
                 ' Typed text is taken as minutes and multiplied by 60. Integer overflow above
-                ' 35791394 minutes, or text that is not a number, is caught below and returns "0",
-                ' not "perm".
+                ' 35791394 minutes, or text that is not a number, is caught below and returns
+                ' Nothing.
                 Dim _Time As Integer = Convert.ToInt32(cboBanTime.Text) * 60
                 duration = _Time.ToString
             End If
@@ -281,9 +286,11 @@ Public Class frmAddBan
             Return duration
         Catch ex As Exception
             Log("ERROR in 2142CC.frmAddBan.GetBanTime - " & ex.Message, LogType.App_Errors)
-            ' "0" is returned on any failure, so a ban is still sent instead of the click being
-            ' dropped.
-            Return "0"
+            ' Nothing is returned on any failure, so the click is dropped instead of a ban being
+            ' sent with the wrong length.
+            MessageBox.Show("The ban time is not valid.", AppName, _
+                MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return Nothing
         End Try
     End Function
 
@@ -308,8 +315,7 @@ Public Class frmAddBan
             Return System.DateTime.ParseExact(s, "yyyy/MM/dd hh:mm:ss tt", provider)
         Catch ex As Exception
             Log("ERROR in 2142CC.frmAddBan.GetDateTime - " & ex.Message, LogType.App_Errors)
-            ' A timestamp that does not parse counts as now, so the ban time shown in Load becomes
-            ' about 0 minutes.
+            ' A timestamp that does not parse counts as now.
             Return System.DateTime.Now
         End Try
     End Function
@@ -358,13 +364,13 @@ Public Class frmAddBan
                         BanTime = "perm"
                     Else
                         Dim _Today As Date = Me.GetDateTime(.Cells("period").Value)
-                        Dim span As TimeSpan = System.DateTime.Now.Subtract(_Today)
+                        Dim span As TimeSpan = _Today.ToUniversalTime.Subtract(Me.GetDateTime(.Cells("datetime").Value).ToUniversalTime)
 
 
                         Dim timepassed As Integer = Convert.ToInt32(span.TotalMinutes)
-                        ' Minutes between now and the "period" timestamp, taken as absolute. A ban
-                        ' ending 90 minutes from now gives a span of -90, which becomes 90, so the
-                        ' combo shows the remaining time.
+                        ' Minutes between the "datetime" (creation) and "period" (end) timestamps,
+                        ' both taken back to UTC so a daylight-saving change in between does not
+                        ' count, and taken as absolute, so the combo shows the ban's full length.
                         BanTime = Math.Abs(timepassed).ToString
 
                     End If
@@ -462,7 +468,7 @@ Public Class frmAddBan
 
             Loop Until position = 0
 
-            Return True
+            Return sIP.Split("."c).Length = 4
 
         Catch ex As Exception
             Log("ERROR in 2142CC.frmAddBan.CheckIP - " & ex.Message, LogType.App_Errors)

@@ -212,6 +212,25 @@ Public Class RconScreensTests
         WaitShown("Are you sure you want to Clear the Ban List?", 2)
         WaitFor(Function() f.lblBans.Text = "Bans: 0", 10, "the cleared count")
         Assert.Equal(0, Bans.Rows.Count)
+
+        ' An edit of a two-hour ban made an hour ago keeps its full length
+        Dim timed As New DataSet
+        Dim t = timed.Tables.Add("ban")
+        For Each c In {"datetime", "nick", "method", "period", "address", "cdkeyhash", "profileid", "by", "reason"}
+            t.Columns.Add(c)
+        Next
+        t.Rows.Add(Date.UtcNow.AddHours(-1).ToString("ddd MMM dd HH:mm:ss yyyy", Globalization.CultureInfo.GetCultureInfo("en-US")), "Timed", "Key", "7200", "127.0.0.40", New String("e"c, 32), "5", "admin", "spam")
+        p.SaveBanListXMLFile("", timed)
+        Click(f.btnBanlistRefresh)
+        WaitFor(Function() f.lblBans.Text = "Bans: 1", 10, "the timed ban")
+        UI(f, Sub() f.grdBanlist.Rows(0).Selected = True)
+        Click(f.btnEditBan)
+        edit = WaitForForm(Of frmAddBan)()
+        UI(edit, Sub() Assert.Equal("120", edit.cboBanTime.Text))
+        Click(edit.UltraButton1)
+        WaitShown("Ban Successfully Updated.", 3)
+        WaitFor(Function() Not edit.Visible, 10, "the edit window to close")
+        Assert.Equal("7200", CStr(Bans.Rows(0)("period")))
     End Sub
     ' ---------------------------------------------------------------- I1 reserved slots
 

@@ -150,8 +150,8 @@ Public Class frmAutoAdmin
                 .chkBannedWordsEnabled.Checked = Row.LanguageFilterEnabled
                 .UpDownWarnsBeforeKick.Value = Row.LanguageFilterWarns
                 .UpDownKicksBeforeBan.Value = Row.LanguageFilterKicks
-                ' A null word list leaves the list box as it is rather than clearing it.
-                If Not Row.IsLanguageFilterWordsNull Then : FillBannedWordsList(Row.LanguageFilterWords) : End If
+                ' A null word list counts as empty and clears the list box.
+                If Not Row.IsLanguageFilterWordsNull Then : FillBannedWordsList(Row.LanguageFilterWords) : Else : FillBannedWordsList("") : End If
 
                 ' Only the enabled flag is null-checked; the kick and ban counts are read whenever
                 ' it is set.
@@ -231,6 +231,7 @@ Public Class frmAutoAdmin
 
         Catch ex As Exception
             Log("ERROR in 2142CC.frmAutoAdmin.SaveControlValues - " & ex.Message, LogType.App_Errors)
+            Throw
         End Try
 
     End Sub
@@ -260,13 +261,13 @@ Public Class frmAutoAdmin
 
     ''' <summary>
     ''' Empty pieces are skipped, so the trailing comma from MakeBannedWordsList adds no blank
-    ''' entry. An empty string exits before clearing, keeping the current list.
+    ''' entry. An empty string clears the current list and exits.
     ''' </summary>
     Private Sub FillBannedWordsList(ByVal str As String)
 
         Try
 
-            If str = "" Then : Exit Sub : End If
+            If str = "" Then : lstBannedWords.Items.Clear() : Exit Sub : End If
 
             Dim sArr() As String = str.Split(","c)
             lstBannedWords.Items.Clear()
@@ -389,10 +390,9 @@ Public Class frmAutoAdmin
             Dim sIn As String = sr.ReadToEnd
             sr.Close()
 
-            ' Splits on CR and then drops LF, so CRLF and CR-only files give one word per line. A
-            ' file with LF-only breaks comes in as a single entry with its words run together.
+            ' Splits on CR and LF, so CRLF, CR-only and LF-only files give one word per line.
             ' Lines are appended unchanged to the existing list.
-            Dim sArr() As String = sIn.Split(ControlChars.Cr)
+            Dim sArr() As String = sIn.Split(New Char() {ControlChars.Cr, ControlChars.Lf})
             For Each c As String In sArr
                 c = c.Replace(ControlChars.Lf, "")
                 c = c.Replace(ControlChars.Cr, "")
@@ -444,6 +444,7 @@ Public Class frmAutoAdmin
         Catch ex As Exception
             cls_Globals.Log("ERROR in 2142CC.frmAutoAdmin.btnApplyChanges_Click - " & ex.Message, LogType.App_Errors)
             ApplyMessage = "ERROR Applying Auto-Admin Settings!"
+            SetButtonState(True)
 
         End Try
 
@@ -551,7 +552,7 @@ Public Class frmAutoAdmin
 
         Try
 
-            ' WriteLine ends lines with CRLF, which the import's CR split reads back one word per
+            ' WriteLine ends lines with CRLF, which the import's CR/LF split reads back one word per
             ' line. Words are written in the list's sorted order.
             Dim sr As New System.IO.StreamWriter(PathName)
             With lstBannedWords

@@ -57,13 +57,16 @@ Public Class frmBanlist
                 cls_Globals.SaveTextToFile(sBanText, Application.StartupPath & "\banlist.xml", "")
 
                 Dim fs As New System.IO.FileStream(Application.StartupPath & "\banlist.xml", System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.ReadWrite)
-                Dim reader As New XmlTextReader(fs)
-                ' Stops the reader from fetching external resources named in the downloaded
-                ' document.
-                reader.XmlResolver = Nothing
                 Dim ds As New DataSet
-                ds.ReadXml(reader)
-                fs.Close()
+                Try
+                    Dim reader As New XmlTextReader(fs)
+                    ' Stops the reader from fetching external resources named in the downloaded
+                    ' document.
+                    reader.XmlResolver = Nothing
+                    ds.ReadXml(reader)
+                Finally
+                    fs.Close()
+                End Try
 
                 ' With no tables the grid is bound to the empty designer template and the method
                 ' returns early. The Finally block still re-enables Refresh, and _NumBans keeps
@@ -119,13 +122,19 @@ Public Class frmBanlist
         cls_Globals.Forms.frmBanlist.lblBans.Text = "Bans: " & _NumBans.ToString
     End Sub
 
+    Private Shared Function FormatLocal(ByVal utc As Date) As String
+        Dim local As Date = TimeZone.CurrentTimeZone.ToLocalTime(utc)
+        Dim zone As String = TimeZone.CurrentTimeZone.StandardName
+        If TimeZone.CurrentTimeZone.IsDaylightSavingTime(local) Then zone = TimeZone.CurrentTimeZone.DaylightName
+        Return Format(local, "yyyy/MM/dd hh:mm:ss tt ") & zone
+    End Function
+
     Private Shared Function FormatDates()
         Try
             Dim provider As System.Globalization.CultureInfo = New System.Globalization.CultureInfo("en-US")
-            ' The offset is read once for the current moment and applied to every row. The server
+            ' Each value is shifted by the offset in effect at that moment. The server
             ' time is treated as UTC, so at -5:00 "Mon Jan 05 14:30:00 2009" shows as "2009/01/05
             ' 09:30:00 AM" plus the zone name.
-            Dim ts As TimeSpan = TimeZone.CurrentTimeZone.GetUtcOffset(Date.Now)
 
             For Each ugr As UltraGridRow In cls_Globals.Forms.frmBanlist.grdBanlist.Rows
                 Dim olddt As Date
@@ -133,9 +142,9 @@ Public Class frmBanlist
                 ' fails here ends the whole loop through the outer Catch, and every later row
                 ' keeps its raw text.
                 olddt = Date.ParseExact(CStr(ugr.Cells("datetime").Value), "ddd MMM dd HH:mm:ss yyyy", provider)
-                Dim newdt As Date = olddt.Add(ts)
+                Dim newdt As Date
 
-                ugr.Cells("datetime").Value = Format(newdt, "yyyy/MM/dd hh:mm:ss tt ") & TimeZone.CurrentTimeZone.StandardName
+                ugr.Cells("datetime").Value = FormatLocal(olddt)
 
                 Try
                     If (ugr.Cells("period").Value).ToString.ToLower = "perm" Then
@@ -148,8 +157,7 @@ Public Class frmBanlist
                         ' "unkown" without stopping the loop.
                         seconds = Convert.ToDouble(ugr.Cells("period").Value)
                         newdt = olddt.AddSeconds(seconds)
-                        newdt = newdt.Add(ts)
-                        ugr.Cells("period").Value = Format(newdt, "yyyy/MM/dd hh:mm:ss tt ") & TimeZone.CurrentTimeZone.StandardName
+                        ugr.Cells("period").Value = FormatLocal(newdt)
                     End If
                 Catch ex As Exception
                     ugr.Cells("period").Value = "unkown"

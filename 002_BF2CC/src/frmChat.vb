@@ -94,11 +94,11 @@ Public Class frmChat
                 Dim ChannelName As String
                 Dim ChannelGroup As String
                 Dim Message As String
-                ' An entry with fewer than 6 fields goes to the console unformatted and ends the
-                ' loop, so later entries in the same batch are not shown.
+                ' An entry with fewer than 6 fields goes to the console unformatted and the
+                ' loop moves on to the next entry in the same batch.
                 If command.Length < 6 Then
                     cls_Globals.Forms.frmChat.ctlLog.ChatLog(ch, LogType.Console, False, True)
-                    Exit For
+                    Continue For
                 Else
                     Player = command(1)
                     Team = command(2)

@@ -85,7 +85,7 @@ Public Class frmGetLogs
             Else
                 data = BF2CC.Comm.Log.GetChatFile(BF2CC.Comm.Token, Me.ListBox.SelectedItem.ToString)
             End If
-            fs = New IO.FileStream(FileName, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+            fs = New IO.FileStream(FileName, IO.FileMode.Create, IO.FileAccess.Write)
             fs.Write(data, 0, data.Length)
             fs.Close()
             ' Opened with the system's viewer for the file, which is notepad on Windows.

@@ -32,6 +32,13 @@ Public Class frmJoin
             Exit Sub
         End If
 
+        If txtPW1.Text = "" Then
+            msg = "Please type a new password in both boxes."
+            MessageBox.Show(msg, AppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            txtPW1.Focus()
+            Exit Sub
+        End If
+
         ' The password is stored in the profile before it is used for this join.
         _Config.ChangePassword(Me._Username, Me.txtPW1.Text)
         cls_Globals.cfg.JoinPassword = Me.txtPW1.Text

@@ -56,8 +56,8 @@ Public Class frmLogin
             Exit Sub
         End If
 
-        ' A failure here, such as a non-numeric port in CInt, is only logged. The connect attempt
-        ' below still runs with whatever SvrParams already held.
+        ' A failure here, such as a non-numeric port in CInt, is logged and the connect attempt
+        ' below is skipped.
         Try
             SvrParams.Name = cboServers.Text
             SvrParams.IP = txtIP.Text.Trim
@@ -72,6 +72,8 @@ Public Class frmLogin
 
         Catch ex As Exception
             Log("ERROR in 2142CC.frmLogin.btnLogin_Click - " & ex.Message, LogType.App_Errors)
+            Me.Cursor = Cursors.Default
+            Exit Sub
         End Try
 
         Try
@@ -281,7 +283,7 @@ Public Class frmLogin
                 dsServerLogins.AcceptChanges()
 
                 If index > 0 Then index -= 1S
-                cboServers.SelectedRow = cboServers.Rows(index)
+                If cboServers.Rows.Count > 0 Then cboServers.SelectedRow = cboServers.Rows(index)
                 cboServers.EndUpdate()
 
             End If

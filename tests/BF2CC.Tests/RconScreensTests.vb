@@ -649,6 +649,12 @@ Public Class RconScreensTests
                      Assert.Equal(" -- ", main.CtlServerStatus.lblMapName.Text)
                  End Sub)
 
+        ' A port that is no number stops the login, so the last server is not reached again.
+        UI(lw, Sub() lw.txtPort.Text = "")
+        Click(lw.btnLogin)
+        Thread.Sleep(3000)
+        Assert.False(cls_Globals.cfg.IsConnected)
+
         ' The login window connects to the other server.
         UI(lw, Sub()
                       lw.txtPort.Text = CStr(AppDomain.CurrentDomain.GetData("otherPort"))

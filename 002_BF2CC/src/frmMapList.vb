@@ -69,6 +69,7 @@ Public Class frmMapList
         Catch ex As Exception
             Log("ERROR in 2142CC.frmMapList.frmMapList_Activated - " & ex.Message, LogType.App_Errors)
         Finally
+            Me.ctlMapList.AllowCboModValueChangedEvent = True
             If origDashBoardState = False Then _ctlDashboard.SetButtonState(False)
         End Try
 
@@ -193,16 +194,18 @@ Public Class frmMapList
         Try
             Dim thisAssembly As System.Reflection.Assembly = System.Reflection.Assembly.GetEntryAssembly
             Dim asmName As String = thisAssembly.GetName.Name.ToString
-            Dim s As System.IO.Stream = thisAssembly.GetManifestResourceStream(asmName & "." & fname)
-            If Not s Is Nothing Then
-                If IO.File.Exists(fname) Then
-                    IO.File.Delete(fname)
+            Using s As System.IO.Stream = thisAssembly.GetManifestResourceStream(asmName & "." & fname)
+                If Not s Is Nothing Then
+                    If IO.File.Exists(Application.StartupPath & "\" & fname) Then
+                        IO.File.Delete(Application.StartupPath & "\" & fname)
+                    End If
+                    Dim sOut As String
+                    Using sr As New System.IO.StreamReader(s)
+                        sOut = sr.ReadToEnd
+                        SaveTextToFile(sOut, Application.StartupPath & "\" & fname, "")
+                    End Using
                 End If
-                Dim sOut As String
-                Dim sr As New System.IO.StreamReader(s)
-                sOut = sr.ReadToEnd
-                SaveTextToFile(sOut, Application.StartupPath & "\" & fname, "")
-            End If
+            End Using
         Catch ex As Exception
             Log("ERROR in 2142CC.cls_Config.CreateDefaultConfigFile - " & ex.Message, LogType.App_Errors)
         End Try

@@ -16,6 +16,12 @@ Public Class frmOptions
     ''' </summary>
     Private c_cellBadCell As UltraWinGrid.UltraGridCell
 
+    ''' <summary>
+    ''' Unused toolbar buttons value read from the config in Load. Closing without Save writes it
+    ''' back.
+    ''' </summary>
+    Private _StoredUnusedToolbarButtons As String
+
     Public Sub New()
         MyBase.New()
 
@@ -112,7 +118,7 @@ Public Class frmOptions
                 If Convert.ToInt16(cfg_value) < 5 Then cfg_value = "5"
                 sldRefreshServer.Value = Convert.ToInt16(cfg_value)
             Catch ex As Exception
-                sldRefreshServer.Value = "3"
+                sldRefreshServer.Value = "5"
             End Try
 
             'Get Kick Delay
@@ -207,7 +213,8 @@ Public Class frmOptions
             End Try
 
             Try
-                optUnusedToolbarButtons.Value = cm.GetCfgSetting("GUI_Options/ShowUnusedToolbarButtons")
+                _StoredUnusedToolbarButtons = cm.GetCfgSetting("GUI_Options/ShowUnusedToolbarButtons")
+                optUnusedToolbarButtons.Value = _StoredUnusedToolbarButtons
             Catch ex As Exception
             End Try
 
@@ -282,8 +289,8 @@ Public Class frmOptions
 
     ''' <summary>
     ''' Entries are separated by tabs, and each entry is Menu and Reason split on Chr(&amp;HFF).
-    ''' Empty entries are skipped but still use up an index, so ReasonsID and Order come from the
-    ''' position in the split. For "a&lt;FF&gt;b&lt;tab&gt;c&lt;FF&gt;d&lt;tab&gt;", the rows get
+    ''' Empty entries are skipped and use up no number, so ReasonsID and Order run contiguously
+    ''' from 0. For "a&lt;FF&gt;b&lt;tab&gt;c&lt;FF&gt;d&lt;tab&gt;", the rows get
     ''' IDs 0 and 1, and the empty third element is ignored. An entry without Chr(&amp;HFF) throws
     ''' on reason(1), and the catch stops the loading of every later entry.
     ''' </summary>
@@ -296,16 +303,18 @@ Public Class frmOptions
             Dim arrReasons() As String
             arrReasons = Split(data, vbTab)
             Dim DSreason As dsdReasons.ReasonsRow
+            Dim nOrder As Integer = 0
 
             For X = 0 To arrReasons.GetUpperBound(0)
                 If arrReasons(X).Length <> 0 Then
                     reason = Split(arrReasons(X), Chr(&HFF))
                     DSreason = dsReasons.Reasons.NewReasonsRow
-                    DSreason.ReasonsID = X
+                    DSreason.ReasonsID = nOrder
                     DSreason.Menu = reason(0)
                     DSreason.Reason = reason(1)
-                    DSreason.Order = X
+                    DSreason.Order = nOrder
                     dsReasons.Reasons.Rows.Add(DSreason)
+                    nOrder += 1
                 End If
             Next
 
@@ -334,7 +343,7 @@ Public Class frmOptions
             Dim i As Int16
             For i = 0 To num_rows
                 foundRows = dsReasons.Reasons.Select("Order = " & i.ToString)
-                If Not foundRows Is Nothing Then
+                If Not foundRows Is Nothing AndAlso foundRows.Length > 0 Then
                     If Not foundRows(0).IsMenuNull AndAlso Not foundRows(0).IsReasonNull Then
                         If foundRows(0).Menu.Trim.Length > 0 AndAlso foundRows(0).Reason.Trim.Length > 0 Then
                             ' Each entry is Menu, Chr(&HFF), Reason and a closing tab. The
@@ -620,6 +629,7 @@ Public Class frmOptions
     Private Sub frmOptions_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         If SaveButtonClicked = False Then
             Try
+                If _StoredUnusedToolbarButtons IsNot Nothing Then cls_Globals._Config.SetCfgSetting("GUI_Options/ShowUnusedToolbarButtons", _StoredUnusedToolbarButtons)
                 cls_Globals.SetToolBarButtons()
             Catch ex As Exception
                 cls_Globals.Log("ERROR in 2142CC.frmOptions.frmOptions_Closing - Setting Buttons - " & ex.Message, LogType.App_Errors)
@@ -757,6 +767,7 @@ Public Class frmOptions
             ofrm.Tag = "userprofile"
             ofrm.AdminRow = e.Cell.Row
             ofrm.ShowDialog(Me)
+            ofrm.Dispose()
         End If
     End Sub
 

@@ -965,23 +965,23 @@ Partial Public Class frmPlayers
             If IsNumeric(t.Text.Trim) Then
                 'Enforce MaxBanTime here
 
-                If cls_Globals.cfg.MaxBanTime <> 0 Then
+                If cls_Globals.cfg.MaxBanTime > 0 Then
                     ' The request is capped at MaxBanTime. For example, 20000 with a cap of 10080
                     ' gives 10080 minutes, while 60 with the same cap stays 60.
-                    If cls_Globals.cfg.MaxBanTime < Convert.ToInt32(t.Text.Trim) Then           'if maxban time is less than requested ban time...set to max ban time
+                    If cls_Globals.cfg.MaxBanTime < CInt(t.Text.Trim) Then           'if maxban time is less than requested ban time...set to max ban time
                         intMinutes = cls_Globals.cfg.MaxBanTime
                     Else
-                        intMinutes = Convert.ToInt32(t.Text.Trim)
+                        intMinutes = CInt(t.Text.Trim)
                     End If
                 Else                'Set to 0 (Perm) - No Limits
-                    intMinutes = Convert.ToInt32(t.Text)
+                    intMinutes = CInt(t.Text)
                 End If
 
 
                 ' A request of 0 (perm) becomes the cap whenever a cap exists. For example, 0 with
                 ' a cap of 1440 bans for 1440 minutes.
-                If t.Text.Trim = "0" Then
-                    If cls_Globals.cfg.MaxBanTime <> 0 Then
+                If intMinutes = 0 Then
+                    If cls_Globals.cfg.MaxBanTime > 0 Then
                         intMinutes = cls_Globals.cfg.MaxBanTime
                     End If
                 End If
@@ -989,11 +989,12 @@ Partial Public Class frmPlayers
                 'The user has entered a non-Numeric Value :(
                 'Yes - Initialize the last set/applied MaxBanTime setting
                 intMinutes = cls_Globals.cfg.MaxBanTime
+                If intMinutes < 0 Then intMinutes = 0
 
                 Dim s As String
 
-                ' A non-numeric entry falls back to the cap, and the fallback is written back into
-                ' the box.
+                ' A non-numeric entry falls back to the cap (Perm when there is none or it is
+                ' unknown), and the fallback is written back into the box.
                 If intMinutes = 0 Then
                     s = "Perm"
                 Else

@@ -278,7 +278,7 @@ Public Class RconPlayerTests
 
     <Fact>
     Public Sub BanFromTheGridTakesTheBanTimeOrPermWhenItIsNotANumber()
-        Login.WithStandIn(Players, False, AddressOf Ban)
+        Login.WithStandIn(Players.Concat({"Pvt_Lee,1,5,60,1b2c3d4e5f60718293a4b5c6d7e8f90a,127.0.0.13"}).ToArray, False, AddressOf Ban)
     End Sub
 
     Private Shared Sub Ban()
@@ -297,6 +297,13 @@ Public Class RconPlayerTests
         WaitFor(Function() ShownText("You Must Enter a Numeric Number!" & vbCrLf & "Ban Time Being set to : Perm"), 10, "the ban time message")
         WaitFor(Function() Bans(Port).ContainsKey("9f3a1c2b4d5e6f708192a3b4c5d6e7f8"), 30, "the second ban")
         Assert.Equal("perm", Bans(Port)("9f3a1c2b4d5e6f708192a3b4c5d6e7f8"))
+
+        ' A time with a fraction is rounded to whole minutes, not taken as perm.
+        menu = RightClickPlayer("Pvt_Lee")
+        UI(menu, Sub() CType(MenuItem(menu, "Ban Time"), ToolStripControlHost).Control.Text = "2.4")
+        ClickMenu(menu, "Ban", "Team Killing")
+        WaitFor(Function() Bans(Port).ContainsKey("1b2c3d4e5f60718293a4b5c6d7e8f90a"), 30, "the third ban")
+        Assert.Equal("120", Bans(Port)("1b2c3d4e5f60718293a4b5c6d7e8f90a"))
     End Sub
 
     <Fact>

@@ -81,6 +81,7 @@ Public Class frmServerSettings
 
             'Reset Dataset Changed State
             Me.dsGameInfo.AcceptChanges()
+            cls_Globals.Forms.frmServerSettings.ctlServerSettings.SetButtonState(False)
 
             StatusMsg = "Successfully Updated Server Settings!"
             cls_Globals.SetStatusText(StatusMsg, True, 3000)
@@ -88,9 +89,9 @@ Public Class frmServerSettings
         Catch ex As Exception
             ' On failure AcceptChanges is skipped, so the dataset keeps its pending edits.
             cls_Globals.Log("ERROR in 2142CC.frmServerSettings.btnApplyChanges_Click (Unable to Apply New Server Settings!) - " + ex.Message, LogType.App_Errors)
+            MessageBox.Show("Unable to Apply New Server Settings! - " + ex.Message, cls_Globals.AppName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
-            ' Runs on success and on failure, so the buttons are switched off either way.
-            cls_Globals.Forms.frmServerSettings.ctlServerSettings.SetButtonState(False)
+            ' Runs on success and on failure, so the cursor is restored either way.
             Me.Cursor = Cursors.Default
         End Try
     End Sub

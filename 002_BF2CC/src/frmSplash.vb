@@ -57,13 +57,14 @@ Public Class frmSplash
 
             If Not s Is Nothing Then
 
-                If Not (File.Exists(fname) = False) Then
-                    File.Delete(fname)
+                If Not (File.Exists(Application.StartupPath & "\" & fname) = False) Then
+                    File.Delete(Application.StartupPath & "\" & fname)
                 End If
 
                 Dim res As StreamReader = New StreamReader(s)
 
                 Dim str As String = res.ReadToEnd
+                res.Close()
 
                 SaveTextToFile(str, Application.StartupPath & "\" & fname, "")
 
@@ -135,8 +136,8 @@ Public Class frmSplash
         End If
 
         Me.Visible = True
-        ShowEULA()
         _FormHasBeenActivated = True
+        ShowEULA()
     End Sub
 
 End Class

@@ -46,6 +46,7 @@ Public Class frmTip
             Try
                 _TipFile.Save(_Path)
             Catch exx As Exception
+                cls_Globals.Log("ERROR in 2142CC.frmTip.frmTip_Closing - Unable to Save Tips.xml - " & exx.Message, LogType.App_Errors)
             End Try
         End Try
     End Sub

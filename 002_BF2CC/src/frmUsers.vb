@@ -5,6 +5,7 @@ Imports Infragistics.Win
 Public Class frmUsers
     Private _boolLoadingGroupSettings As Boolean
     Private _boolGroupHasBeenChanged As Boolean
+    Private _strLoadedGroup As String
 
     Private Structure _HashesToDelete
         Dim Name As String
@@ -42,6 +43,7 @@ Public Class frmUsers
                 Forms.frmUsers.Cursor = Cursors.WaitCursor
                 Forms.frmUsers.grdUsers.BeginUpdate()
                 Forms.frmUsers.dsUsers.Clear()
+                Forms.frmUsers._alHashesToDelete.Clear()
                 Forms.frmUsers.dsUsers.Merge(Comm.User.GetUsers(Comm.Token), False)
 
                 ReplaceHashesWithAsterisks()
@@ -135,6 +137,7 @@ Public Class frmUsers
     Public Sub CancelChanges()
         Try
             dsUsers.RejectChanges()
+            _alHashesToDelete.Clear()
 
             LoadHashes()
             SetButtonState(False)
@@ -209,6 +212,11 @@ Public Class frmUsers
         Select Case Key
             Case "User Profiles"
                 cboGroups = CType(UltraToolbarsManager.Toolbars("toolbarUserProfiles").Tools("User Profiles"), Infragistics.Win.UltraWinToolbars.ComboBoxTool)
+                If _boolGroupHasBeenChanged = True AndAlso _strLoadedGroup IsNot Nothing AndAlso cboGroups.Text <> _strLoadedGroup Then
+                    If MessageBox.Show("The group """ & _strLoadedGroup & """ has been modified." & vbNewLine & "Do you want to save the changes?", AppName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                        SaveRolesForGroup(_strLoadedGroup)
+                    End If
+                End If
                 LoadRolesForGroup(cboGroups.Text)
         End Select
     End Sub
@@ -282,6 +290,7 @@ Public Class frmUsers
     End Sub
     Private Sub SaveRolesForGroup(ByVal Groupname As String)
         Try
+            _strLoadedGroup = Groupname
             With Me.ctlUserProfiles
                 SaveGroupPropertiesRow(Groupname, "r_Kick", Convert.ToString(Convert.ToInt16(.chkKick.Checked)))
                 SaveGroupPropertiesRow(Groupname, "r_Ban", Convert.ToString(Convert.ToInt16(.chkBan.Checked)))
@@ -330,6 +339,7 @@ Public Class frmUsers
         Try
             Forms.frmUsers._boolLoadingGroupSettings = True
             Forms.frmUsers.ctlUserProfiles.IsGroupProfileLoading = True
+            Forms.frmUsers._strLoadedGroup = Groupname
 
             Dim GroupProperties() As LorlaLio.BF2.Server.Data.dsdUsers.GroupPropertiesRow = Forms.frmUsers.dsUsers.GroupProperties.Select(String.Format("GroupName='{0}'", Groupname.Replace("'", "''")))
 
@@ -510,10 +520,10 @@ Public Class frmUsers
             Forms.frmUsers.grdUsers.BeginUpdate()
             Forms.frmUsers.Cursor = Cursors.WaitCursor
             Forms.frmUsers.dsUsers.Merge(Comm.User.GetUsers(Comm.Token))
-            Forms.frmUsers.grdUsers.EndUpdate()
         Catch ex As Exception
             Log("ERROR in 2142CC.frmUsers.RefreshUsers - " & ex.Message, LogType.App_Errors)
         Finally
+            Forms.frmUsers.grdUsers.EndUpdate()
             Forms.frmUsers.Cursor = Cursors.Default
         End Try
     End Sub
@@ -672,8 +682,8 @@ Public Class frmUsers
 
             grdUsers.ActiveRow.Selected = True
 
-            Dim strUsername As String = grdUsers.ActiveRow.Cells("UserName").Value
-            Dim strHash As String = grdUsers.ActiveRow.Cells("Hash").Value
+            Dim strUsername As String = Convert.ToString(grdUsers.ActiveRow.Cells("UserName").Value)
+            Dim strHash As String = Convert.ToString(grdUsers.ActiveRow.Cells("Hash").Value)
             Dim ans As DialogResult
 
             Dim Msg As String = "Are you sure you want to delete the"
@@ -687,9 +697,12 @@ Public Class frmUsers
             ans = MessageBox.Show(Msg, AppName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
             If ans <> Windows.Forms.DialogResult.Yes Then Exit Sub
 
+            grdUsers.DeleteSelectedRows(False)
+            If dsUsers.Users.Select("Username = '" & strUsername.Replace("'", "''") & "'").Length <> 0 Then Exit Sub
+
             Dim drArray() As DataRow = dsUsers.UserProperties.Select("Username = '" & strUsername.Replace("'", "''") & "' AND PropName = 'Hash'")
             If drArray.Length <> 0 Then
-                dsUsers.UserProperties.RemoveUserPropertiesRow(drArray(0))
+                drArray(0).Delete()
             End If
 
             Dim hashToDelete As New _HashesToDelete
@@ -701,7 +714,6 @@ Public Class frmUsers
         Catch ex As Exception
             Log("ERROR in 2142CC.frmUsers.DeleteUser - " & ex.Message, LogType.App_Errors)
         End Try
-        grdUsers.DeleteSelectedRows(False)
     End Sub
     Private Sub frmUsers_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         If btnApplyChanges.Enabled = True Then
@@ -712,6 +724,7 @@ Public Class frmUsers
             Select Case ans
                 Case Windows.Forms.DialogResult.Yes
                     ApplyChanges()
+                    If btnApplyChanges.Enabled = True Then e.Cancel = True
                 Case Windows.Forms.DialogResult.No
                 Case Windows.Forms.DialogResult.Cancel
                     e.Cancel = True

@@ -74,6 +74,9 @@ Public Class DaemonAdminTests
 
     Private Shared Sub RefuseAccountEdits()
         Login.ToDaemon()
+        Dim seed = Comm.User.GetUsers(Comm.Token)
+        seed.UserProperties.AddUserPropertiesRow("admin", "Hash", New String("a"c, 32))
+        Comm.User.SaveUsers(Comm.Token, seed)
         Dim users = OpenAdmins()
         users.BeginInvoke(New MethodInvoker(Sub() users.btnAddUser.PerformClick()))
         Shows("Please input a Username!")
@@ -90,6 +93,10 @@ Public Class DaemonAdminTests
         Dim ds = Comm.User.GetUsers(Comm.Token)
         Assert.Equal(1, ds.Users.Count)
         Assert.True(CBool(ds.Users(0).IsEnabled))
+        ' The refused delete keeps our key hash through the next Apply.
+        UI(users, Sub() Row(users, "admin").Cells("IsEnabled").Value = True)
+        Apply(users)
+        Assert.Single(Comm.User.GetUsers(Comm.Token).UserProperties.Select("Username = 'admin' AND PropName = 'Hash'"))
     End Sub
 
     ' ---------------------------------------------------------------- J2 groups and permissions

@@ -33,14 +33,16 @@ Public Class frmVOIPSettings
             ' This runs only if SetVOIPInfo did not throw; on failure the rows stay modified, so
             ' Cancel Changes can still revert them.
             Me.ctlVOIPSettings.dsVOIP.AcceptChanges()
+            cls_Globals.Forms.frmVOIP.ctlVOIPSettings.SetButtonState(False)
             cls_Globals.SetStatusText("Successfully Updated VOIP Settings!", True, 3000)
             If (cls_Globals.cfg.ConnectionType = ConnectionType.Daemon) Then
                 cls_Globals.SetProfileAsterisk(True)
             End If
         Catch ex As Exception
             cls_Globals.Log("ERROR in 2142CC.frmVOIPSettings.btnApplyChanges_Click - " & ex.Message, LogType.App_Errors)
+            btnApplyChanges.Enabled = True
+            btnCancelChanges.Enabled = True
         Finally
-            cls_Globals.Forms.frmVOIP.ctlVOIPSettings.SetButtonState(False)
             Me.Cursor = Cursors.Default
         End Try
     End Sub

@@ -21,7 +21,7 @@ Public Class DaemonAdminTests
         End Using
     End Sub
 
-    ' ---------------------------------------------------------------- J1 admin accounts
+    ' ---------------------------------------------------------------- admin accounts
 
     <Fact>
     Public Sub AdminAccountsAreAddedChangedAndDeletedThroughTheAdminsForm()
@@ -99,7 +99,7 @@ Public Class DaemonAdminTests
         Assert.Single(Comm.User.GetUsers(Comm.Token).UserProperties.Select("Username = 'admin' AND PropName = 'Hash'"))
     End Sub
 
-    ' ---------------------------------------------------------------- J2 groups and permissions
+    ' ---------------------------------------------------------------- groups and permissions
 
     <Fact>
     Public Sub GroupsAndTheirPermissionsAreEditedThroughTheAdminsForm()
@@ -153,7 +153,7 @@ Public Class DaemonAdminTests
         Assert.Empty(Comm.User.GetUsers(Comm.Token).Groups.Select("GroupName = 'Temp'"))
     End Sub
 
-    ' ---------------------------------------------------------------- J3 disconnect a session
+    ' ---------------------------------------------------------------- disconnect a session
 
     <Fact>
     Public Sub AnAdminDisconnectsAnotherAdminsSession()
@@ -178,7 +178,7 @@ Public Class DaemonAdminTests
         Assert.IsType(Of SessionException)(ex)
     End Sub
 
-    ' ---------------------------------------------------------------- J4/J5 export and import accounts
+    ' ---------------------------------------------------------------- export and import accounts
 
     <Fact>
     Public Sub UserAccountsAreExportedToAFileAndImportedFromOne()
@@ -217,7 +217,7 @@ Public Class DaemonAdminTests
         Shows("ERROR: Invalid User Accounts File Format!")
     End Sub
 
-    ' ---------------------------------------------------------------- H6/H7 export and import the ban list
+    ' ---------------------------------------------------------------- export and import the ban list
 
     <Fact>
     Public Sub TheBanListIsExportedToAFileAndImportedFromOne()
@@ -258,7 +258,7 @@ Public Class DaemonAdminTests
         Shows("ERROR: Invalid Ban List File Format!")
     End Sub
 
-    ' ---------------------------------------------------------------- K1 auto-admin
+    ' ---------------------------------------------------------------- auto-admin
 
     <Fact>
     Public Sub AutoAdminSettingsAreAppliedToTheDaemon()
@@ -292,7 +292,7 @@ Public Class DaemonAdminTests
         Assert.Equal({"""noob""", "*cheat*"}, row.LanguageFilterWords.Split(","c).Where(Function(w) w <> "").OrderBy(Function(w) w, StringComparer.Ordinal).ToArray)
     End Sub
 
-    ' ---------------------------------------------------------------- K2 in-game admin aliases
+    ' ---------------------------------------------------------------- in-game admin aliases
 
     <Fact>
     Public Sub InGameAdminAliasesAreSavedFromTheOptions()
@@ -344,7 +344,7 @@ Public Class DaemonAdminTests
                      saved.Rows.Cast(Of DataRow).Select(Function(r) r("Alias") & "|" & r("Message")).OrderBy(Function(a) a, StringComparer.Ordinal).ToArray)
     End Sub
 
-    ' ---------------------------------------------------------------- C9/C10 admin accounts from the players grid
+    ' ---------------------------------------------------------------- admin accounts from the players grid
 
     <Fact>
     Public Sub APlayersHashIsRegisteredToAnAdmin()
@@ -398,7 +398,7 @@ Public Class DaemonAdminTests
         Assert.Empty(Comm.User.GetUsers(Comm.Token).Users.Select("Username = 'Alpha'"))
     End Sub
 
-    ' ---------------------------------------------------------------- E5/F2/F4 edits saved into the profile
+    ' ---------------------------------------------------------------- edits saved into the profile
 
     <Fact>
     Public Sub AFailedSaveKeepsTheChangesToSave()

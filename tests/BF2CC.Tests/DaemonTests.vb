@@ -29,7 +29,7 @@ Public Class DaemonTests
         Return text
     End Function
 
-    ' ---------------------------------------------------------------- A4 log in to the daemon
+    ' ---------------------------------------------------------------- log in to the daemon
 
     <Fact>
     Public Sub DaemonLoginReachesTheMainWindow()
@@ -45,7 +45,7 @@ Public Class DaemonTests
                      Assert.True(cls_Globals.svr.IsRunning)
                      Assert.Equal("Restart BF2 Server", cls_Globals._ctlDashboard.btnStart.Text)
                  End Sub)
-        ' B9: the connected admins, ourselves.
+        ' The connected admins, ourselves.
         WaitFor(Function() Panel("Admins") = "Admins: 1", 10, "Admins: 1")
         ' The action buttons, Pause and Auto Balance among them, are all set.
         Assert.DoesNotContain("SetActionButton", LogText)
@@ -106,7 +106,7 @@ Public Class DaemonTests
         WaitFor(Function() LogText.Contains("ERROR in 2142CC.Form1.RestoreDaemonProfiles - viewer does not have the permission (r_CreateProfiles) for this action."), 30, "the refusal in the log")
     End Sub
 
-    ' ------------------------------------- D6/D7 stop, start and restart; waiting for the start
+    ' ------------------------------------- stop, start and restart; waiting for the start
 
     <Fact>
     Public Sub TheServerIsStoppedStartedAndRestarted()
@@ -169,7 +169,7 @@ Public Class DaemonTests
         WaitFor(Function() Logged(1) = 2, 10, "the second stop in the log")
     End Sub
 
-    ' ---------------------------------------------- B9/B6 the connected admins and log type 104
+    ' ---------------------------------------------- the connected admins and log type 104
 
     <Fact>
     Public Sub OtherAdminsLoggingInAndOutAreCounted()
@@ -192,7 +192,7 @@ Public Class DaemonTests
         WaitFor(Function() Panel("Admins") = text, 15, text)
     End Sub
 
-    ' ------------------------------------------------ B6/A6 log type 107: forcibly disconnected
+    ' ------------------------------------------------ log type 107: forcibly disconnected
 
     <Fact>
     Public Sub BeingDisconnectedByAnAdministratorEndsOurSession()
@@ -211,7 +211,7 @@ Public Class DaemonTests
         Assert.Equal("", Comm.Token)
     End Sub
 
-    ' -------------------------------------------------------- B5 old daemon and chat log files
+    ' -------------------------------------------------------- old daemon and chat log files
 
     <Fact>
     Public Sub OldDaemonAndChatLogsAreRetrieved()
@@ -262,7 +262,7 @@ Public Class DaemonTests
         UI(f, AddressOf f.Close)
     End Sub
 
-    ' ------------------------------------------------------------- G1-G8 profiles on the dashboard
+    ' ------------------------------------------------------------- profiles on the dashboard
 
     ''' <summary>Opens the Dashboard pane (Screens toolbar) and returns it once shown.</summary>
     Private Shared Function ShowDashboard() As ctlDashboard
@@ -294,7 +294,7 @@ Public Class DaemonTests
         dash.BeginInvoke(New MethodInvoker(AddressOf dash.btnProfileGameSettingsDelete.PerformClick))
         WaitFor(Function() ShownText("You must always have at least 1 profile."), 10, "the refusal")
 
-        ' G2: the name is cleaned; the daemon keeps it and loads it on start.
+        ' The name is cleaned; the daemon keeps it and loads it on start.
         dash.BeginInvoke(New MethodInvoker(AddressOf dash.btnProfileGameSettingsAdd.PerformClick))
         AnswerInputBox("Add a new Profile", "My Map!")
         WaitFor(Function() Panel("Profile") = "Profile: My_Map", 10, "Profile: My_Map")
@@ -307,11 +307,11 @@ Public Class DaemonTests
         WaitFor(Function() ShownText("A Profile exists with that name already."), 10, "the duplicate message")
         AnswerInputBox("Add a new Profile", "")
 
-        ' G1: selecting a profile loads it.
+        ' Selecting a profile loads it.
         UI(dash, Sub() dash.cboProfiles.Value = "default")
         WaitFor(Function() Panel("Profile") = "Profile: default", 10, "Profile: default")
 
-        ' G3: confirmed, the selected profile goes from the daemon and the list.
+        ' Confirmed, the selected profile goes from the daemon and the list.
         SyncLock Shown
             Answers("Are you sure you want to delete the profile") = DialogResult.Yes
         End SyncLock
@@ -340,11 +340,10 @@ Public Class DaemonTests
                      dash.txtGamespyPort.Text = "29999"
                      Assert.True(dash.btnSaveChanges.Enabled)
                  End Sub)
-        ' G4
         dash.BeginInvoke(New MethodInvoker(AddressOf dash.btnSaveChanges.PerformClick))
         WaitFor(Function() ShownText("Profile: 'default' Successfully Saved."), 10, "the saved message")
         Assert.Equal("29999", SavedGamespyPort())
-        ' G5: a cancelled edit gives way to the saved profile.
+        ' A cancelled edit gives way to the saved profile.
         UI(dash, Sub()
                      dash.txtGamespyPort.Text = "30000"
                      dash.btnCancelChanges.PerformClick()

@@ -14,7 +14,7 @@ Public Class RconPlayerTests
         "Sgt_Rock,1,42,35,9f3a1c2b4d5e6f708192a3b4c5d6e7f8,127.0.0.11",
         "Lt_Kim,2,17,80,0a1b2c3d4e5f60718293a4b5c6d7e8f9,127.0.0.12"}
 
-    ' ---------------------------------------------------------------- A3 login over RCON
+    ' ---------------------------------------------------------------- login over RCON
 
     <Fact>
     Public Sub LoginOverRconReachesTheMainWindowInItsMode()
@@ -66,7 +66,7 @@ Public Class RconPlayerTests
         End Get
     End Property
 
-    ' ---------------------------------------------------------------- B1 status panel
+    ' ---------------------------------------------------------------- status panel
 
     <Fact>
     Public Sub TheStatusPanelShowsTheServerSnapshotAndFollowsIt()
@@ -98,7 +98,7 @@ Public Class RconPlayerTests
         Assert.Equal("[0]", label(st.lblNumPlayersTeam2))
     End Sub
 
-    ' ---------------------------------------------------------------- B2/B3 player list, auto-refresh
+    ' ---------------------------------------------------------------- player list, auto-refresh
 
     <Fact>
     Public Sub ThePlayerListFillsAndAutoRefreshTurnsOffAndOn()
@@ -386,7 +386,7 @@ Public Class RconPlayerTests
                  End Sub)
     End Sub
 
-    ' ---------------------------------------------------------------- C12 warn/kick/ban from the chat
+    ' ---------------------------------------------------------------- warn/kick/ban from the chat
 
     <Fact>
     Public Sub WarnKickAndBanFromTheChatWindow()

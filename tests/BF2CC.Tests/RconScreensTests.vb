@@ -102,7 +102,7 @@ Public Class RconScreensTests
         UI(main, Sub() Assert.False(main.Button2.Visible OrElse main.Button4.Visible))
     End Sub
 
-    ' ---------------------------------------------------------------- H1-H5 ban list
+    ' ---------------------------------------------------------------- ban list
 
     <Fact>
     Public Sub TheBanListIsShownUnbannedAddedEditedAndCleared()
@@ -116,7 +116,7 @@ Public Class RconScreensTests
         Login.ToStandIn()
         Dim main = cls_Globals.Forms.Form1
 
-        ' H1 view
+        ' view
         ClickTool(main.Toolbar_Screens, "Banlist")
         Dim f = WaitForForm(Of frmBanlist)()
         WaitFor(Function() f.lblBans.Text = "Bans: 2", 10, "the ban count")
@@ -126,7 +126,7 @@ Public Class RconScreensTests
                   Assert.Equal("Sgt_Rock", CStr(f.grdBanlist.Rows(0).Cells("nick").Value))
               End Sub)
 
-        ' H5 edit: no row selected, then the key ban's reason changed
+        ' edit: no row selected, then the key ban's reason changed
         Click(f.btnEditBan)
         WaitShown("You must select a Row to Edit.")
         UI(f, Sub() f.grdBanlist.Rows(0).Selected = True)
@@ -142,7 +142,7 @@ Public Class RconScreensTests
         WaitFor(Function() Not edit.Visible, 10, "the edit window to close")
         Assert.Equal("aimbot", CStr(Bans.Select("cdkeyhash = '9f3a1c2b4d5e6f708192a3b4c5d6e7f8'")(0)("reason")))
 
-        ' H4 add: a short hash is refused, a full one added, the same one again refused
+        ' add: a short hash is refused, a full one added, the same one again refused
         Click(f.btnAddBan)
         Dim add = WaitForForm(Of frmAddBan)()
         UI(add, Sub()
@@ -176,7 +176,7 @@ Public Class RconScreensTests
         Click(f.btnBanlistRefresh)
         WaitFor(Function() f.lblBans.Text = "Bans: 3", 10, "the refreshed count")
 
-        ' H2 unban the selected address ban
+        ' unban the selected address ban
         UI(f, Sub()
                   For Each r As Infragistics.Win.UltraWinGrid.UltraGridRow In f.grdBanlist.Rows
                       r.Selected = CStr(r.Cells("method").Value) = "Address"
@@ -201,7 +201,7 @@ Public Class RconScreensTests
                   Assert.False(f.grdBanlist.Selected.Rows(0).Hidden)
               End Sub)
 
-        ' H3 clear: Cancel keeps the list, Yes clears it
+        ' clear: Cancel keeps the list, Yes clears it
         Click(f.btnBanlistClear)
         WaitShown("Are you sure you want to Clear the Ban List?")
         Assert.Equal(1, Bans.Rows.Count)
@@ -232,7 +232,7 @@ Public Class RconScreensTests
         WaitFor(Function() Not edit.Visible, 10, "the edit window to close")
         Assert.Equal("7200", CStr(Bans.Rows(0)("period")))
     End Sub
-    ' ---------------------------------------------------------------- I1 reserved slots
+    ' ---------------------------------------------------------------- reserved slots
 
     <Fact>
     Public Sub ReservedSlotsAreShownAddedDeletedExportedClearedAndImported()
@@ -303,7 +303,7 @@ Public Class RconScreensTests
         Assert.Equal({"Bravo", "Charlie", "Delta"}, ListNames(f))
     End Sub
 
-    ' ---------------------------------------------------------------- B7 chat
+    ' ---------------------------------------------------------------- chat
 
     <Fact>
     Public Sub TheChatWindowShowsTheServersChatHistoryAndNewLines()
@@ -332,7 +332,7 @@ Public Class RconScreensTests
         Assert.Equal(1, Split(text, "Hello before").Length - 1)
     End Sub
 
-    ' ---------------------------------------------------------------- B4 log window
+    ' ---------------------------------------------------------------- log window
 
     <Fact>
     Public Sub TheLogWindowShowsTheLogFilteredByTypeAndCountsErrors()
@@ -379,7 +379,7 @@ Public Class RconScreensTests
         ClickTool(log.UltraToolbarsManager1, "Reset Error Count")
         WaitFor(Function() ErrorsPanel() = "Errors: 0", 10, "the reset error count")
     End Sub
-    ' ---------------------------------------------------------------- M1-M5 client options
+    ' ---------------------------------------------------------------- client options
 
     Private Shared Function OpenOptions(ByVal key As String) As frmOptions
         ClickTool(cls_Globals.Forms.Form1.toolbar_Main, key)
@@ -470,7 +470,7 @@ Public Class RconScreensTests
         Login.ToStandIn()
         Dim main = cls_Globals.Forms.Form1
 
-        ' M2 refresh rates and kick delay
+        ' refresh rates and kick delay
         Dim f = OpenOptions("Refresh Rates")
         UI(f, Sub()
                   Assert.Equal("Refresh", f.tabOptions.SelectedTab.Key)
@@ -488,7 +488,7 @@ Public Class RconScreensTests
         Assert.Equal(20, cls_Globals._clsRefreshPlayers.RefreshTime)
         Assert.Equal(8, cls_Globals._clsRefreshServer.RefreshTime)
 
-        ' M3 reasons: the last one moved up and reworded, a blank one dropped
+        ' reasons: the last one moved up and reworded, a blank one dropped
         f = OpenOptions("W/K/B Reasons")
         UI(f, Sub()
                   Assert.Equal("Reasons", f.tabOptions.SelectedTab.Key)
@@ -508,7 +508,7 @@ Public Class RconScreensTests
         ' The players' action menus are rebuilt from them.
         UI(main, Sub() Assert.Equal({"Team Killing", "Spawn Camping", "Language"}, Captions("Kick")))
 
-        ' M4 GUI options and style
+        ' GUI options and style
         f = OpenOptions("GUI Options")
         UI(f, Sub()
                   Assert.Equal("GUI", f.tabOptions.SelectedTab.Key)
@@ -595,7 +595,7 @@ Public Class RconScreensTests
         WaitFor(Function() Not f.Visible, 10, "the options to close")
     End Sub
 
-    ' ---------------------------------------------------------------- A6 disconnect, switch server
+    ' ---------------------------------------------------------------- disconnect, switch server
 
     <Fact>
     Public Sub DisconnectEndsTheSessionAndTheLoginWindowReachesAnotherServer()
@@ -607,7 +607,7 @@ Public Class RconScreensTests
                     host.SetData("port", server.Port)
                     host.SetData("otherPort", other.Port)
                     host.Run(AddressOf DisconnectAndSwitch)
-                    ' A7: the login window's Quit ends the program.
+                    ' The login window's Quit ends the program.
                     Assert.True(host.Exited(30))
                 End Using
             End Using
@@ -669,7 +669,7 @@ Public Class RconScreensTests
         lw = WaitFor(Function() OpenForms.OfType(Of frmLogin).FirstOrDefault(Function(l) l.Visible), 10, "the login window")
         Assert.False(cls_Globals.cfg.IsConnected)
 
-        ' A7: closing the window asks before quitting and stays when not confirmed; Quit
+        ' Closing the window asks before quitting and stays when not confirmed; Quit
         ' confirmed exits.
         lw.BeginInvoke(New MethodInvoker(AddressOf lw.Close))
         WaitShown("Are you sure you want to Quit the 2142cc Client?")
@@ -711,7 +711,7 @@ Public Class RconScreensTests
         Assert.DoesNotContain("session is not valid", LogText)
     End Sub
 
-    ' ---------------------------------------------------------------- A7 quit, tab layout restored
+    ' ---------------------------------------------------------------- quit, tab layout restored
 
     <Fact>
     Public Sub QuitSavesTheTabLayoutAndTheNextLoginReopensItsScreens()

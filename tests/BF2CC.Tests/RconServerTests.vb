@@ -43,7 +43,7 @@ Public Class RconServerTests
         Return s
     End Function
 
-    ' ---------------------------------------------------------------- D1 send a message to the server
+    ' ---------------------------------------------------------------- send a message to the server
 
     <Fact>
     Public Sub AMessageIsSaidToAllPlayersAndBlankTextIsNotSent()
@@ -63,7 +63,7 @@ Public Class RconServerTests
         WaitFor(Function() LogText.Contains("Message Sent: Round ends in 5 minutes"), 10, "the log line")
     End Sub
 
-    ' ---------------------------------------------------------------- D2 send a console command
+    ' ---------------------------------------------------------------- send a console command
 
     <Fact>
     Public Sub AConsoleCommandRunsFromTheButtonAndFromTheEnterKey()
@@ -87,7 +87,7 @@ Public Class RconServerTests
         Assert.Equal("", ConsoleText)
     End Sub
 
-    ' ---------------------------------------------------------------- D3 pause, D4 auto-balance
+    ' ---------------------------------------------------------------- pause, auto-balance
 
     <Fact>
     Public Sub PauseFollowsItsButtonButNotWhileTheServerStateIsShown()
@@ -128,7 +128,7 @@ Public Class RconServerTests
         Assert.Equal("0", Login.Exec("exec sv.autoBalanceTeam"))
     End Sub
 
-    ' ---------------------------------------------------------------- D5 restart the map
+    ' ---------------------------------------------------------------- restart the map
 
     <Fact>
     Public Sub RestartingTheMapAsksFirstAndRestartsOnlyOnYes()
@@ -153,7 +153,7 @@ Public Class RconServerTests
                 End Function, 10, "the status")
     End Sub
 
-    ' ---------------------------------------------------------------- E1-E3 map control
+    ' ---------------------------------------------------------------- map control
 
     ''' <summary>Opens the Map Control pane and waits for the rotation with its current-map icon.</summary>
     Private Shared Function MapControl() As UltraGrid
@@ -261,7 +261,7 @@ Public Class RconServerTests
         Assert.DoesNotContain("TIMEOUT", LogText)
     End Sub
 
-    ' ---------------------------------------------------------------- E4 map list screen
+    ' ---------------------------------------------------------------- map list screen
 
     <Fact>
     Public Sub TheEditedMapListIsAppliedToTheServerButNotUnchangedOrEmpty()
@@ -305,7 +305,7 @@ Public Class RconServerTests
         c.BeginInvoke(New MethodInvoker(Sub() CType(c, Object).PerformClick()))
     End Sub
 
-    ' ---------------------------------------------------------------- E6 MapList.con, ServerSettings.con
+    ' ---------------------------------------------------------------- MapList.con, ServerSettings.con
 
     <Fact>
     Public Sub TheFileMenuHasTheServerWriteItsMapListAndSettings()
@@ -324,7 +324,7 @@ Public Class RconServerTests
         WaitFor(Function() LogText.Contains("ServerSettings.con Written to Server"), 10, "the settings written")
     End Sub
 
-    ' ---------------------------------------------------------------- F1 game settings
+    ' ---------------------------------------------------------------- game settings
 
     <Fact>
     Public Sub GameSettingsAreReadAndAppliedLive()
@@ -378,7 +378,7 @@ Public Class RconServerTests
         WaitFor(Function() ShownText("The Welcome Message is Limited to 7 lines."), 10, "the message")
     End Sub
 
-    ' ---------------------------------------------------------------- F3 VOIP settings
+    ' ---------------------------------------------------------------- VOIP settings
 
     <Fact>
     Public Sub VoipSettingsAreReadAndApplied()
@@ -410,7 +410,7 @@ Public Class RconServerTests
         Assert.Equal("127.0.0.5", Login.Exec("exec sv.voipServerRemoteIP"))
     End Sub
 
-    ' ---------------------------------------------------------------- F5 import a .con file
+    ' ---------------------------------------------------------------- import a .con file
 
     <Fact>
     Public Sub ImportingAConFileFillsTheMapListOrTheSettingsScreen()
@@ -456,7 +456,7 @@ Public Class RconServerTests
         Directory.Delete(dir, True)
     End Sub
 
-    ' ---------------------------------------------------------------- A4 disconnect
+    ' ---------------------------------------------------------------- disconnect
 
     <Fact>
     Public Sub DisconnectClosesTheLinkToTheServer()
@@ -472,7 +472,7 @@ Public Class RconServerTests
         WaitFor(Function() links() = 0, 10, "the link to the server closed")
     End Sub
 
-    ' ---------------------------------------------------------------- D7 stop the server
+    ' ---------------------------------------------------------------- stop the server
 
     <Fact>
     Public Sub StoppingTheServerSendsQuitOnlyAfterYes()

@@ -363,8 +363,8 @@ Public Class frmAddBan
                     If .Cells("period").Value.ToString.ToLower = "never" Then
                         BanTime = "perm"
                     Else
-                        Dim _Today As Date = Me.GetDateTime(.Cells("period").Value)
-                        Dim span As TimeSpan = _Today.ToUniversalTime.Subtract(Me.GetDateTime(.Cells("datetime").Value).ToUniversalTime)
+                        Dim banEnd As Date = Me.GetDateTime(.Cells("period").Value)
+                        Dim span As TimeSpan = banEnd.ToUniversalTime.Subtract(Me.GetDateTime(.Cells("datetime").Value).ToUniversalTime)
 
 
                         Dim timepassed As Integer = Convert.ToInt32(span.TotalMinutes)

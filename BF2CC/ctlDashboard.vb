@@ -186,7 +186,7 @@ Public Class ctlDashboard
             clsProfiles.SaveProfileToDaemon()
             ' SaveProfileToDaemon logs its own errors, and only a successful save clears the changed
             ' flag and the map list's edit marker, so after a failed one Save stays on.
-            If cfg.ProfileHasChanged Then SetButtonState(True)
+            If Not clsProfiles._SaveSucceeded Then SetButtonState(True)
         Catch ex As Exception
             Log("ERROR in 2142CC.ctlDashboard.btnSaveChanges_Click - " & ex.Message, LogType.App_Errors)
         Finally

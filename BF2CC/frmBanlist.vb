@@ -142,7 +142,6 @@ Public Class frmBanlist
                 ' fails here ends the whole loop through the outer Catch, and every later row
                 ' keeps its raw text.
                 olddt = Date.ParseExact(CStr(ugr.Cells("datetime").Value), "ddd MMM dd HH:mm:ss yyyy", provider)
-                Dim newdt As Date
 
                 ugr.Cells("datetime").Value = FormatLocal(olddt)
 
@@ -156,8 +155,7 @@ Public Class frmBanlist
                         ' AM. Text that is not "perm" in any case and not a number ends up as
                         ' "unkown" without stopping the loop.
                         seconds = Convert.ToDouble(ugr.Cells("period").Value)
-                        newdt = olddt.AddSeconds(seconds)
-                        ugr.Cells("period").Value = FormatLocal(newdt)
+                        ugr.Cells("period").Value = FormatLocal(olddt.AddSeconds(seconds))
                     End If
                 Catch ex As Exception
                     ugr.Cells("period").Value = "unkown"

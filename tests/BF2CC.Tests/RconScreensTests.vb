@@ -158,6 +158,8 @@ Public Class RconScreensTests
                 End Sub)
         Click(add.UltraButton1)
         WaitShown("Ban Successfully Updated.", 2)
+        ' The box is seen before it closes; the form is cleared after it
+        WaitFor(Function() add.txtHash.Text = "", 10, "the add form to clear")
         Dim added = Bans.Select("cdkeyhash = 'ffffeeeeddddccccbbbbaaaa99998888'")
         Assert.Single(added)
         Assert.Equal("Cheater", CStr(added(0)("nick")))

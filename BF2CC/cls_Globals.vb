@@ -564,8 +564,8 @@ Partial Public Class cls_Globals
         End Try
     End Sub
     ''' <summary>
-    ''' Reached by Invoke for log type 1, and called directly on the polling thread for the
-    ''' start-failure codes. IsRunning must be cleared before SetToolBarButtons reads it.
+    ''' Reached by Invoke for log type 1 and for the start-failure codes. IsRunning must be
+    ''' cleared before SetToolBarButtons reads it.
     ''' </summary>
     Public Shared Sub BF2ServerIsStopped()
         'Reset All Objects
@@ -776,7 +776,8 @@ Partial Public Class cls_Globals
     End Function
     ''' <summary>
     ''' E.g. "Gulf Of Oman" gives "gulf_of_oman": spaces become underscores, then the result is
-    ''' trimmed and lower-cased. Returns Nothing on error.
+    ''' trimmed and lower-cased. The names in the list below give their file names, which have no
+    ''' underscores. Returns Nothing on error.
     ''' </summary>
     Public Shared Function ConvertMapNameToFilename(ByVal filename As String) As String
         Dim re As String
@@ -786,13 +787,13 @@ Partial Public Class cls_Globals
             'Weed out non-standard map naming convention scenerios, Strip out underscores, and standardize capitalizations
             Select Case filename.ToLower.Trim
                 Case "operation smoke screen"
-                    filename = "OperationSmokeScreen"
+                    re = "OperationSmokeScreen"
                 Case "great wall"
-                    filename = "GreatWall"
+                    re = "GreatWall"
                 Case "operation road rage"
-                    filename = "operationroadrage"
+                    re = "operationroadrage"
                 Case "operation harvest"
-                    filename = "operationharvest"
+                    re = "operationharvest"
             End Select
 
             Return re.Trim.ToLower
@@ -1693,9 +1694,6 @@ Partial Public Class cls_Globals
 
                         'If there's a log to insert into the collection then do the work
                         If Tmp.Logs.Rows.Count > 0 Then
-                            'Analyze every log for a possible event that will fire off a User Notice to do some action
-                            AnaylyzeLogsForEvents(Tmp)
-
                             'Format and update the Logs grid
                             _ctlLog.grdLog.BeginUpdate()
                             clsProfiles.dsLogs.Merge(Tmp)
@@ -1703,6 +1701,8 @@ Partial Public Class cls_Globals
 
                         End If
                     End SyncLock
+                    'Analyze every log for a possible event that will fire off a User Notice to do some action
+                    If Tmp.Logs.Rows.Count > 0 Then AnaylyzeLogsForEvents(Tmp)
 
                     IIf(FirstRun, FirstRun = False, FirstRun = (TempID = cfg.LogIndex))
 
@@ -1760,10 +1760,10 @@ Partial Public Class cls_Globals
     End Sub
 
     ''' <summary>
-    ''' Runs on the log polling thread. Types 0 and 1 are marshalled to the UI thread with
-    ''' Invoke, which blocks polling until they return. The failure codes call
-    ''' BF2ServerIsStopped and MessageBox.Show on this thread, so polling waits until the box is
-    ''' dismissed.
+    ''' Runs on the log polling thread, outside the grid lock. Types 0, 1, 6 and 104, and
+    ''' BF2ServerIsStopped for the failure codes, are marshalled to the UI thread with Invoke, which
+    ''' blocks polling until they return. The failure codes' MessageBox.Show runs on this thread,
+    ''' so polling waits until the box is dismissed.
     ''' </summary>
     Private Shared Sub AnaylyzeLogsForEvents(ByVal ds As dsdLog)
         'Loops through the dsdLog's Logs DataTable looking for any important events that need to happen
@@ -1774,7 +1774,7 @@ Partial Public Class cls_Globals
                     Case -1
                     Case 6
                         'Record New Map in Logs
-                        _ctlMap.ShowNextMap()
+                        Forms.Form1.Invoke(New MethodInvoker(AddressOf _ctlMap.ShowNextMap))
                     Case 0
                         'BF2 Server is Starting
                         Dim d As New dWaitForBF2ServerToStart(AddressOf WaitForBF2ServerToStart)
@@ -1796,30 +1796,30 @@ Partial Public Class cls_Globals
 
                     Case 100
                         'Daemon failed to start the server with a port is already in use error
-                        BF2ServerIsStopped()
+                        Forms.Form1.Invoke(New dBF2ServerIsStopped(AddressOf BF2ServerIsStopped))
                         MessageBox.Show("Unable to Start the BF2 Server." & vbCrLf & _
                                         "R-Con Port is already in use.", AppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Case 101
                         'Daemon failed to start the server with a any broken script error
-                        BF2ServerIsStopped()
+                        Forms.Form1.Invoke(New dBF2ServerIsStopped(AddressOf BF2ServerIsStopped))
                         MessageBox.Show("Error Starting BF2 Server!" & vbCrLf & _
                                         "The BF2CC - ModManager scripts are not installed correctly or" & vbCrLf & _
                                         "the wrong Script Revision is installed.", AppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Case 102
                         'Daemon failed to start the server becausae the mod manager script was not found
-                        BF2ServerIsStopped()
+                        Forms.Form1.Invoke(New dBF2ServerIsStopped(AddressOf BF2ServerIsStopped))
                         MessageBox.Show("Error Starting BF2 Server!" & vbCrLf & _
                                         "The ModManager.con file was Not Found on your server." & vbCrLf & _
                                         "BF2CC requires the ModManager scripts be installed on your server.", AppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Case 108
                         'Daemon failed to start the server; User Does not have access to coop mode
-                        BF2ServerIsStopped()
+                        Forms.Form1.Invoke(New dBF2ServerIsStopped(AddressOf BF2ServerIsStopped))
                         MessageBox.Show("Error Starting BF2 Server!" & vbCrLf & _
                                        "You do NOT have permission to run this server in Coop mode." & vbCrLf & _
                                        "Please remove the " & Chr(34) & "gpm_coop" & Chr(34) & " game mode from your map list.", AppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Case 109
                         'Daemon failed to start the server; User Does not have access to Titan mode
-                        BF2ServerIsStopped()
+                        Forms.Form1.Invoke(New dBF2ServerIsStopped(AddressOf BF2ServerIsStopped))
                         MessageBox.Show("Error Starting BF2 Server!" & vbCrLf & _
                                         "You do NOT have permission to run this server in Titan mode." & vbCrLf & _
                                         "Please remove the " & Chr(34) & "gpm_ti" & Chr(34) & " game mode from your map list.", AppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -1830,7 +1830,7 @@ Partial Public Class cls_Globals
 
                         'Get Sessions
                     Case 104
-                        GetSessions()
+                        Forms.Form1.Invoke(New MethodInvoker(AddressOf GetSessions))
 
                         'Connected Admins changed on the server.
                     Case 106
@@ -1935,6 +1935,7 @@ Partial Public Class cls_Globals
             SetAdminsCount(CShort(dt.Rows.Count))
 
         Catch ex As Exception
+            If Forms.frmUsers IsNot Nothing Then Forms.frmUsers.grdUsers.EndUpdate()
             Log("ERROR in 2142CC.cls_Globals.GetSessions - " & ex.Message, LogType.App_Errors)
         End Try
     End Sub
@@ -1994,7 +1995,7 @@ Partial Public Class cls_Globals
             ' Setting Line     ::= "VOIP.Codec %Name%"
             ' MapList Line     ::= "mapList.append %MapName% %Gamemode% %PlayerCount%"
             ' GameSettings line::= "game.setMaxPlayers %maxplayers%"
-            For Each strLine In strFrom.Split(vbCrLf)
+            For Each strLine In strFrom.Split(vbCrLf.ToCharArray)
                 t = strLine.Split
                 If t(0).Trim.ToLower = "maplist.append" Then b = True : Exit For 'Map List Detected
             Next

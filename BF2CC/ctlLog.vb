@@ -157,6 +157,7 @@ Public Class ctlLog
             End If
 
             Try
+                btn1 = Nothing
                 Select Case LogType
                     Case LogType.Admin_Messages
                         btn1 = CType(Me.UltraToolbarsManager1.Toolbars(0).Tools("A"), StateButtonTool)
@@ -209,6 +210,7 @@ Public Class ctlLog
                     Else
                         loc = loc - 1
                     End If
+                    loc = Forms.Form1.Invoke(d)
 
                     ' Past 200000 characters, RemoveText drops the oldest 5000.
                     If loc > 200000 Then
@@ -394,7 +396,7 @@ Public Class ctlLog
                 If rc <> -1 Then
                     ' wParam holds the request code in its low word and the position in its high word.
                     ' For MaxVal 300 it is 4 + 300 * 65536 = 19660804.
-                    PostMessageA(txtLog.Handle, WM_VSCROLL, SB_THUMBPOSITION + (&H10000 * (MaxVal)), 0)
+                    PostMessageA(txtLog.Handle, WM_VSCROLL, SB_THUMBPOSITION + (MaxVal << 16), 0)
                 End If
             End If
         Catch ex As TypeLoadException

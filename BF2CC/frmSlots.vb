@@ -44,8 +44,12 @@ Public Class frmSlots
     End Sub
 
     Private Sub btnClearList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearList.Click
-        Comm.ReservedSlots.ClearNames(Comm.Token)
-        Me.lstNames.Items.Clear()
+        Try
+            Comm.ReservedSlots.ClearNames(Comm.Token)
+            Me.lstNames.Items.Clear()
+        Catch ex As Exception
+            Log("ERROR in 2142CC.frmSlots.btnClearList_Click - " & ex.Message, LogType.App_Errors)
+        End Try
     End Sub
 
     Private Sub btnDeleteNames_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteNames.Click

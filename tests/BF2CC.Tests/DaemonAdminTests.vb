@@ -435,17 +435,17 @@ Public Class DaemonAdminTests
                   Assert.False(maps.btnMapsApplyChanges.Visible)
                   Assert.Equal("gpm_cq", maps.cboGPM.Value)
                   ' Only the installed maps of the mod and game mode are offered.
-                  Assert.Equal({"Camp Gibraltar", "Sidi Power Plant"}, Rows(maps.grdMapsAll).Where(Function(r) Not r.Hidden).Select(Function(r) CStr(r.Cells("MapName").Value)).ToArray)
-                  PickMap(maps.grdMapsAll, "Sidi Power Plant", maps.btnMapsAdd)
+                  Assert.Equal({"Camp Gibraltar", "Operation Harvest"}, Rows(maps.grdMapsAll).Where(Function(r) Not r.Hidden).Select(Function(r) CStr(r.Cells("MapName").Value)).ToArray)
+                  PickMap(maps.grdMapsAll, "Operation Harvest", maps.btnMapsAdd)
                   PickMap(maps.grdMaps, "Minsk", maps.btnMapsRemove)
               End Sub)
         SaveProfile()
-        Dim edited = {"camp_gibraltar|gpm_cq", "suez_canal|gpm_cq", "sidi_power_plant|gpm_cq"}
+        Dim edited = {"camp_gibraltar|gpm_cq", "suez_canal|gpm_cq", "operationharvest|gpm_cq"}
         Dim saved = Function() SavedProfile("RunningMaps").Select("", "[Order]").Select(Function(r) CStr(r("MapName")) & "|" & CStr(r("GameMode"))).ToArray
         Assert.Equal(edited, saved())
         ' Applied, the profile gives the game server file names.
         Comm.Profile.LoadProfile(Comm.Token, "default", False)
-        Assert.Equal({"camp_gibraltar", "suez_canal", "sidi_power_plant"}, ServerMaps())
+        Assert.Equal({"camp_gibraltar", "suez_canal", "operationharvest"}, ServerMaps())
 
         ' Without a game mode nothing can be added.
         UI(f, Sub() maps.cboGPM.Value = Nothing)
@@ -473,7 +473,7 @@ Public Class DaemonAdminTests
         SaveProfile()
         ClickTool(cls_Globals.Forms.Form1, "Launch BF2 Server")
         WaitFor(Function() Comm.Server.GetLastGameStatus(Comm.Token) = CInt(cls_Globals.GameStatus.Playing), 30, "the server started")
-        Assert.Equal({"suez_canal", "sidi_power_plant", "camp_gibraltar"}, ServerMaps())
+        Assert.Equal({"suez_canal", "operationharvest", "camp_gibraltar"}, ServerMaps())
         Assert.Equal(0, Comm.Map.GetCurrentMap(Comm.Token))
     End Sub
 
@@ -743,7 +743,7 @@ Public Class DaemonAdminTests
         Dim ds As New dsdMapInfo
         ds.AvailMapList.AddAvailMapListRow(0, "camp_gibraltar", "Camp Gibraltar", "bf2142", "gpm_cq,gpm_ti", "16,32,64")
         ds.AvailMapList.AddAvailMapListRow(1, "minsk", "Minsk", "bf2142", "gpm_ti", "32,64")
-        ds.AvailMapList.AddAvailMapListRow(2, "sidi_power_plant", "Sidi Power Plant", "bf2142", "gpm_cq", "16,32,64")
+        ds.AvailMapList.AddAvailMapListRow(2, "operationharvest", "Operation Harvest", "bf2142", "gpm_cq", "16,32,64")
         ds.AvailMapList.AddAvailMapListRow(3, "fall_of_berlin", "Fall Of Berlin", "othermod", "gpm_cq", "32")
         ds.WriteXml(Path.Combine(CStr(AppDomain.CurrentDomain.GetData("profilesDir")), "maps.xml"))
     End Sub

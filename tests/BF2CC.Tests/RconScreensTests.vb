@@ -303,6 +303,13 @@ Public Class RconScreensTests
         slots.AddName("", "Delta")
         UI(f, Sub() f.btnRefresh.PerformClick())
         Assert.Equal({"Bravo", "Charlie", "Delta"}, ListNames(f))
+
+        ' Clear fails once the link to the server is gone: the names stay and the error is logged
+        Login.Exec("exec quit")
+        WaitFor(Function() Not New LorlaLio.BF2.Server.RCON.Command().Connect("127.0.0.1", CInt(AppDomain.CurrentDomain.GetData("port")), Login.Password, 1000), 10, "the server stopped")
+        UI(f, Sub() f.btnClearList.PerformClick())
+        Assert.Equal({"Bravo", "Charlie", "Delta"}, ListNames(f))
+        WaitLog("ERROR in 2142CC.frmSlots.btnClearList_Click")
     End Sub
 
     ' ---------------------------------------------------------------- chat
@@ -372,6 +379,18 @@ Public Class RconScreensTests
         Assert.Contains("Second admin line", LogText)
         Assert.Contains("Third admin line", LogText)
         Assert.DoesNotContain("First admin line", LogText)
+
+        ' A console line is not dropped by the last filter button read (Debug, now off). The
+        ' first entry of an empty log and each later one are coloured to their last character.
+        ClickTool(log.UltraToolbarsManager1, "D")
+        WaitFor(Function() log._LogBit = 2 + 8 + 16, 10, "the filter bits")
+        UI(f, Sub() log.txtLog.Clear())
+        Assert.True(log.Log("> status", LogType.Console))
+        Assert.True(log.Log("Auto admin line", LogType.Auto_Admin))
+        UI(f, Sub()
+                  log.txtLog.Select(log.txtLog.TextLength - 1, 1)
+                  Assert.Equal(Drawing.Color.Blue.ToArgb, log.txtLog.SelectionColor.ToArgb)
+              End Sub)
 
         ' Errors are counted on the status bar until reset
         ClickTool(log.UltraToolbarsManager1, "Reset Error Count")

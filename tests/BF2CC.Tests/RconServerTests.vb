@@ -421,7 +421,7 @@ Public Class RconServerTests
         Dim dir As String = Path.Combine(Path.GetTempPath(), "contests" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(dir)
         Dim maps As String = Path.Combine(dir, "maplist.con"), settings As String = Path.Combine(dir, "serversettings.con")
-        File.WriteAllText(maps, "mapList.append fall_of_berlin gpm_ti 64" & vbCrLf & "mapList.append minsk gpm_cq 16" & vbCrLf & "mapList.append suez_canal gpm_cq 32" & vbCrLf)
+        File.WriteAllText(maps, vbCrLf & "mapList.append fall_of_berlin gpm_ti 64" & vbCrLf & "mapList.append minsk gpm_cq 16" & vbCrLf & "mapList.append suez_canal gpm_cq 32" & vbCrLf)
         File.WriteAllText(settings, "sv.serverName ""Imported Server""" & vbCrLf & "sv.timeLimit 900" & vbCrLf)
 
         ' A cancelled dialog imports nothing.

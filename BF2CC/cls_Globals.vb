@@ -564,10 +564,15 @@ Partial Public Class cls_Globals
         End Try
     End Sub
     ''' <summary>
-    ''' Reached by Invoke for log type 1 and for the start-failure codes. IsRunning must be
-    ''' cleared before SetToolBarButtons reads it.
+    ''' Reached by Invoke for log type 1, and called on the polling thread for the start-failure
+    ''' codes, where it passes itself to the UI thread. IsRunning must be cleared before
+    ''' SetToolBarButtons reads it.
     ''' </summary>
     Public Shared Sub BF2ServerIsStopped()
+        If Forms.Form1.InvokeRequired Then
+            Forms.Form1.Invoke(New dBF2ServerIsStopped(AddressOf BF2ServerIsStopped))
+            Return
+        End If
         'Reset All Objects
         Try
             If cls_Threads._tWaitingForServerToStart IsNot Nothing AndAlso cls_Threads._tWaitingForServerToStart.IsAlive Then
@@ -1761,7 +1766,7 @@ Partial Public Class cls_Globals
 
     ''' <summary>
     ''' Runs on the log polling thread, outside the grid lock. Types 0, 1, 6 and 104, and
-    ''' BF2ServerIsStopped for the failure codes, are marshalled to the UI thread with Invoke, which
+    ''' BF2ServerIsStopped for the failure codes, run on the UI thread through Invoke, which
     ''' blocks polling until they return. The failure codes' MessageBox.Show runs on this thread,
     ''' so polling waits until the box is dismissed.
     ''' </summary>
@@ -1796,30 +1801,30 @@ Partial Public Class cls_Globals
 
                     Case 100
                         'Daemon failed to start the server with a port is already in use error
-                        Forms.Form1.Invoke(New dBF2ServerIsStopped(AddressOf BF2ServerIsStopped))
+                        BF2ServerIsStopped()
                         MessageBox.Show("Unable to Start the BF2 Server." & vbCrLf & _
                                         "R-Con Port is already in use.", AppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Case 101
                         'Daemon failed to start the server with a any broken script error
-                        Forms.Form1.Invoke(New dBF2ServerIsStopped(AddressOf BF2ServerIsStopped))
+                        BF2ServerIsStopped()
                         MessageBox.Show("Error Starting BF2 Server!" & vbCrLf & _
                                         "The BF2CC - ModManager scripts are not installed correctly or" & vbCrLf & _
                                         "the wrong Script Revision is installed.", AppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Case 102
                         'Daemon failed to start the server becausae the mod manager script was not found
-                        Forms.Form1.Invoke(New dBF2ServerIsStopped(AddressOf BF2ServerIsStopped))
+                        BF2ServerIsStopped()
                         MessageBox.Show("Error Starting BF2 Server!" & vbCrLf & _
                                         "The ModManager.con file was Not Found on your server." & vbCrLf & _
                                         "BF2CC requires the ModManager scripts be installed on your server.", AppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Case 108
                         'Daemon failed to start the server; User Does not have access to coop mode
-                        Forms.Form1.Invoke(New dBF2ServerIsStopped(AddressOf BF2ServerIsStopped))
+                        BF2ServerIsStopped()
                         MessageBox.Show("Error Starting BF2 Server!" & vbCrLf & _
                                        "You do NOT have permission to run this server in Coop mode." & vbCrLf & _
                                        "Please remove the " & Chr(34) & "gpm_coop" & Chr(34) & " game mode from your map list.", AppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Case 109
                         'Daemon failed to start the server; User Does not have access to Titan mode
-                        Forms.Form1.Invoke(New dBF2ServerIsStopped(AddressOf BF2ServerIsStopped))
+                        BF2ServerIsStopped()
                         MessageBox.Show("Error Starting BF2 Server!" & vbCrLf & _
                                         "You do NOT have permission to run this server in Titan mode." & vbCrLf & _
                                         "Please remove the " & Chr(34) & "gpm_ti" & Chr(34) & " game mode from your map list.", AppName, MessageBoxButtons.OK, MessageBoxIcon.Information)

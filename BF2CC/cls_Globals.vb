@@ -1693,21 +1693,22 @@ Partial Public Class cls_Globals
                 If cls_Threads._tLoggingThread IsNot Thread.CurrentThread Then Exit Do
 
                 If cfg.T.LogKeepRunning Then
-                    SyncLock _ctlLog.grdLog
-                        'Retrieves New Logs
-                        Tmp = Comm.Log.GetLogsFrom(Comm.Token, cfg.LogIndex)
+                    'Retrieves New Logs
+                    Tmp = Comm.Log.GetLogsFrom(Comm.Token, cfg.LogIndex)
 
-                        'If there's a log to insert into the collection then do the work
-                        If Tmp.Logs.Rows.Count > 0 Then
-                            'Format and update the Logs grid
+                    'If there's a log to insert into the collection then do the work
+                    If Tmp.Logs.Rows.Count > 0 Then
+                        'Analyze every log for a possible event that will fire off a User Notice to do some action
+                        AnaylyzeLogsForEvents(Tmp)
+
+                        'Format and update the Logs grid
+                        SyncLock _ctlLog.grdLog
                             _ctlLog.grdLog.BeginUpdate()
                             clsProfiles.dsLogs.Merge(Tmp)
                             _ctlLog.grdLog.EndUpdate()
+                        End SyncLock
 
-                        End If
-                    End SyncLock
-                    'Analyze every log for a possible event that will fire off a User Notice to do some action
-                    If Tmp.Logs.Rows.Count > 0 Then AnaylyzeLogsForEvents(Tmp)
+                    End If
 
                     IIf(FirstRun, FirstRun = False, FirstRun = (TempID = cfg.LogIndex))
 
